@@ -219,7 +219,8 @@ this.InitializeCulture();
             // The shared dependency list is registered on each request so that the cached page is
             // tied to both source files.
             this.AddWrappedFileDependencies(areas_admin_views_adminhome_index_aspx.@__fileDependencies);
-            this.ValidateRequestMode = System.Web.UI.ValidateRequestMode.Disabled;
+            // Mono's System.Web has no Control.ValidateRequestMode (the page failed with MissingMethodException):
+            // this.ValidateRequestMode = System.Web.UI.ValidateRequestMode.Disabled;
         }
         
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]

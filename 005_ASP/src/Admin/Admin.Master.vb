@@ -1,0 +1,11 @@
+Namespace TicketDesk.Admin
+    Public Class Admin
+        Inherits System.Web.UI.MasterPage
+
+        Protected WithEvents AdminHomeLink As System.Web.UI.WebControls.HyperLink
+        Protected WithEvents SettingsLink As System.Web.UI.WebControls.HyperLink
+        Protected WithEvents UsersLink As System.Web.UI.WebControls.HyperLink
+        Protected WithEvents UsersLinkContainer As System.Web.UI.HtmlControls.HtmlGenericControl
+        Protected WithEvents AdminContentPlaceHolder As System.Web.UI.WebControls.ContentPlaceHolder
+    End Class
+End Namespace

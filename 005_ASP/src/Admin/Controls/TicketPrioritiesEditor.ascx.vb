@@ -1,0 +1,5 @@
+Namespace TicketDesk.Admin.Controls
+    Public Class TicketPrioritiesEditor
+        Inherits System.Web.UI.UserControl
+    End Class
+End Namespace

@@ -1,0 +1,5 @@
+Namespace TicketDesk.Controls
+    Public Class TicketForm
+        Inherits System.Web.UI.UserControl
+    End Class
+End Namespace

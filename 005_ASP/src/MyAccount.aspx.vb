@@ -1,0 +1,41 @@
+Namespace TicketDesk
+    Public Class MyAccount
+        Inherits System.Web.UI.Page
+
+        Protected WithEvents ScriptManager1 As ScriptManager
+        Protected WithEvents Label1 As Label
+        Protected WithEvents DisplayName As TextBox
+        Protected WithEvents DisplayNameRequired As RequiredFieldValidator
+        Protected WithEvents EmailLabel As Label
+        Protected WithEvents Email As TextBox
+        Protected WithEvents EmailRequired As RequiredFieldValidator
+        Protected WithEvents RegularExpressionValidator1 As RegularExpressionValidator
+        Protected WithEvents SaveDetails As Button
+        Protected WithEvents DetailsMessage As Label
+        Protected WithEvents UserDetailsValidationSummary As ValidationSummary
+        Protected WithEvents Panel1 As Panel
+        Protected WithEvents AccordionPane1 As AjaxControlToolkit.AccordionPane
+        Protected WithEvents OldPasswordLabel As Label
+        Protected WithEvents OldPassword As TextBox
+        Protected WithEvents RequiredFieldValidator1 As RequiredFieldValidator
+        Protected WithEvents PasswordLabel As Label
+        Protected WithEvents Password As TextBox
+        Protected WithEvents PasswordRequired As RequiredFieldValidator
+        Protected WithEvents ConfirmPasswordLabel As Label
+        Protected WithEvents ConfirmPassword As TextBox
+        Protected WithEvents ConfirmPasswordRequired As RequiredFieldValidator
+        Protected WithEvents SavePassword As Button
+        Protected WithEvents PasswordMessage As Label
+        Protected WithEvents ValidationSummary1 As ValidationSummary
+        Protected WithEvents PasswordPane As Panel
+        Protected WithEvents AccordionPane2 As AjaxControlToolkit.AccordionPane
+        Protected WithEvents UserAccountAccordion As AjaxControlToolkit.Accordion
+        Protected WithEvents UpdatePanelMyAccount As UpdatePanel
+
+        Protected Sub SaveDetails_Click(ByVal sender As Object, ByVal e As EventArgs)
+        End Sub
+
+        Protected Sub SavePassword_Click(ByVal sender As Object, ByVal e As EventArgs)
+        End Sub
+    End Class
+End Namespace

@@ -1,0 +1,5 @@
+Namespace TicketDesk
+    Public Class TicketCenter
+        Inherits System.Web.UI.Page
+    End Class
+End Namespace
