@@ -28,6 +28,18 @@ Namespace TicketDesk.Engine
             Return True
         End Function
 
+        ' On the site's first start: creates the database named by the "TicketDesk" connection string,
+        ' then the three roles and the administrator account that appSettings names.
+        Public Shared Sub EnsureSiteDatabase()
+            If Not EnsureCreated(ConfigurationManager.ConnectionStrings("TicketDesk").ConnectionString) Then Return
+            For Each role As String In New String() {SecurityManager.TicketSubmittersRoleName, SecurityManager.HelpDeskStaffRoleName, SecurityManager.AdministrativeRoleName}
+                Roles.CreateRole(role)
+            Next
+            Dim adminName As String = ConfigurationManager.AppSettings("AdminUserName")
+            Membership.CreateUser(adminName, ConfigurationManager.AppSettings("AdminPassword"), adminName & "@localhost", "Administrator?", "admin", True, Nothing)
+            Roles.AddUserToRole(adminName, SecurityManager.AdministrativeRoleName)
+        End Sub
+
         ' Puts the application's data folder in place of |DataDirectory|.
         Friend Shared Function ResolveDataDirectory(ByVal connectionString As String) As String
             Dim dataDirectory As String = CStr(AppDomain.CurrentDomain.GetData("DataDirectory"))
