@@ -9,6 +9,8 @@ FCGI_PORT=${SITE_FCGI_PORT:-$FCGI_PORT}
 site="$here/005_ASP/src"
 [ -f "$site/bin/App.dll" ] && [ -f "$site/bin/Mvc.dll" ] || bash "$here/build.sh"
 run=$(mktemp -d /tmp/ticketdesk-site.XXXXXX)
+# nginx workers run as nobody: they must reach the body temp folder inside.
+chmod 755 "$run"
 cat > "$run/nginx.conf" <<CONF
 daemon off;
 worker_processes 1;

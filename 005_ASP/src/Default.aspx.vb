@@ -4,5 +4,8 @@ Namespace TicketDesk
 
         Protected WithEvents form1 As HtmlForm
 
+        Protected Sub Page_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+            Response.Redirect("~/TicketCenter.aspx")
+        End Sub
     End Class
 End Namespace

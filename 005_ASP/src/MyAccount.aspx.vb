@@ -32,10 +32,32 @@ Namespace TicketDesk
         Protected WithEvents UserAccountAccordion As AjaxControlToolkit.Accordion
         Protected WithEvents UpdatePanelMyAccount As UpdatePanel
 
+        Protected Sub Page_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+            If Not IsPostBack Then
+                DisplayName.Text = CStr(HttpContext.Current.Profile.GetPropertyValue("DisplayName"))
+                Email.Text = Membership.GetUser().Email
+            End If
+        End Sub
+
         Protected Sub SaveDetails_Click(ByVal sender As Object, ByVal e As EventArgs)
+            If Not IsValid Then Return
+            HttpContext.Current.Profile.SetPropertyValue("DisplayName", DisplayName.Text)
+            HttpContext.Current.Profile.Save()
+            Dim user As MembershipUser = Membership.GetUser()
+            user.Email = Email.Text
+            Membership.UpdateUser(user)
+            DetailsMessage.Text = "Your account details have been saved."
         End Sub
 
         Protected Sub SavePassword_Click(ByVal sender As Object, ByVal e As EventArgs)
+            If Not IsValid Then Return
+            If Password.Text <> ConfirmPassword.Text Then
+                PasswordMessage.Text = "The new password and its confirmation do not match."
+            ElseIf Membership.GetUser().ChangePassword(OldPassword.Text, Password.Text) Then
+                PasswordMessage.Text = "Your password has been changed."
+            Else
+                PasswordMessage.Text = "The old password is wrong."
+            End If
         End Sub
     End Class
 End Namespace

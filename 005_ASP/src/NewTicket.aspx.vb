@@ -7,6 +7,17 @@ Namespace TicketDesk
         Protected WithEvents MessageLabel As System.Web.UI.WebControls.Label
 
         Protected Sub CreateTicketButton_Click(ByVal sender As Object, ByVal e As EventArgs)
+            If Not IsValid Then Return
+            Dim ticketId As Integer
+            Try
+                Using context As New TicketDesk.Engine.Linq.TicketDataDataContext()
+                    ticketId = TicketDesk.Engine.TicketRules.ForCurrentUser(context).Create(NewTicketForm.GetTicket())
+                End Using
+            Catch ex As Exception
+                MessageLabel.Text = "The ticket could not be created: " & ex.Message
+                Return
+            End Try
+            Response.Redirect("ViewTicket.aspx?id=" & ticketId)
         End Sub
     End Class
 End Namespace

@@ -5,7 +5,7 @@ Namespace TicketDesk
         Protected WithEvents MainContentPlaceHolder As ContentPlaceHolder
         Protected WithEvents AdminLinkContainer As HtmlGenericControl
 
-        Protected Sub Page_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+        Protected Sub Page_Load(ByVal sender As Object, ByVal e As EventArgs)
             AdminLinkContainer.Visible = TicketDesk.Engine.SecurityManager.IsAdministrator
         End Sub
     End Class

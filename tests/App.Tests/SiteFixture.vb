@@ -42,7 +42,7 @@ Public Class SiteFixture
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        Using kill As Process = Process.Start("kill", "-TERM -" & process.Id)
+        Using kill As Process = Process.Start("kill", "-TERM -- -" & process.Id)
             kill.WaitForExit()
         End Using
         process.WaitForExit(10000)
@@ -70,8 +70,10 @@ Public Class Browser
     End Function
 
     ' Posts the current page's form: every field with its current value, the values given (by the
-    ' end of the field's name), and the button pressed (or __EVENTTARGET for a postback link or list).
-    Public Function PostBack(ByVal values As IDictionary(Of String, String), Optional ByVal button As String = Nothing, Optional ByVal eventTarget As String = Nothing) As String
+    ' end of the field's name), and the button pressed (or __EVENTTARGET for a postback link or list);
+    ' with upload (field name's end, file name, bytes), sent as multipart/form-data with that file.
+    Public Function PostBack(ByVal values As IDictionary(Of String, String), Optional ByVal button As String = Nothing, Optional ByVal eventTarget As String = Nothing,
+                             Optional ByVal upload As Tuple(Of String, String, Byte()) = Nothing) As String
         Dim fields As New List(Of KeyValuePair(Of String, String))
         For Each m As Match In Regex.Matches(Html, "<input[^>]*>|<textarea[^>]*>(.*?)</textarea>|<select[^>]*>(.*?)</select>", RegexOptions.Singleline Or RegexOptions.IgnoreCase)
             Dim tag As String = m.Value.Substring(0, m.Value.IndexOf(">"c) + 1)
@@ -118,6 +120,18 @@ Public Class Browser
         End If
         Dim action As String = WebUtility.HtmlDecode(Attr(Regex.Match(Html, "<form[^>]*>", RegexOptions.IgnoreCase).Value, "action"))
         Dim target As New Uri(New Uri(Url), action)
+        If upload IsNot Nothing Then
+            Dim fileField As String = Regex.Match(Html, "name=""([^""]*\$" & Regex.Escape(upload.Item1) & ")""").Groups(1).Value
+            Dim parts As New IO.MemoryStream()
+            Dim write As Action(Of String) = Sub(text) parts.Write(Encoding.UTF8.GetBytes(text), 0, Encoding.UTF8.GetByteCount(text))
+            For Each f As KeyValuePair(Of String, String) In fields
+                write("--b0undary" & vbCrLf & "Content-Disposition: form-data; name=""" & f.Key & """" & vbCrLf & vbCrLf & f.Value & vbCrLf)
+            Next
+            write("--b0undary" & vbCrLf & "Content-Disposition: form-data; name=""" & fileField & """; filename=""" & upload.Item2 & """" & vbCrLf & "Content-Type: text/plain" & vbCrLf & vbCrLf)
+            parts.Write(upload.Item3, 0, upload.Item3.Length)
+            write(vbCrLf & "--b0undary--" & vbCrLf)
+            Return Send(target.ToString(), "multipart/form-data; boundary=b0undary", parts.ToArray())
+        End If
         Dim body As String = String.Join("&", fields.Select(Function(f) Uri.EscapeDataString(f.Key) & "=" & Uri.EscapeDataString(f.Value)))
         Return Send(target.ToString(), "application/x-www-form-urlencoded", Encoding.UTF8.GetBytes(body))
     End Function

@@ -50,7 +50,7 @@ public class AdminHomeTests {
                 Assert.Contains("<a href=\"/Admin/EmailTemplate\">Email Diagnostics</a>", home);
                 Assert.Matches(@"<title>\s*Admin Home\s*</title>", home);
             } finally {
-                using (var kill = Process.Start("kill", "-TERM -" + site.Id)) kill.WaitForExit();
+                using (var kill = Process.Start("kill", "-TERM -- -" + site.Id)) kill.WaitForExit();
                 site.WaitForExit(10000);
             }
         }

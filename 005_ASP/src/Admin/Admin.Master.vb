@@ -7,5 +7,9 @@ Namespace TicketDesk.Admin
         Protected WithEvents UsersLink As System.Web.UI.WebControls.HyperLink
         Protected WithEvents UsersLinkContainer As System.Web.UI.HtmlControls.HtmlGenericControl
         Protected WithEvents AdminContentPlaceHolder As System.Web.UI.WebControls.ContentPlaceHolder
+
+        Protected Sub Page_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+            UsersLinkContainer.Visible = (TicketDesk.Engine.SecurityManager.SecurityMode = "SQL")
+        End Sub
     End Class
 End Namespace

@@ -3,5 +3,9 @@ Namespace TicketDesk.Admin
         Inherits System.Web.UI.Page
 
         Protected WithEvents UsersTool As HtmlTableCell
+
+        Protected Sub Page_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+            UsersTool.Visible = (TicketDesk.Engine.SecurityManager.SecurityMode = "SQL")
+        End Sub
     End Class
 End Namespace

@@ -123,6 +123,15 @@ Namespace TicketDesk.Engine
             Return CanReOpen(ticket) AndAlso SetStatus(ticket, Active, "re-opened the ticket", comment)
         End Function
 
+        ' Saves a file the user uploads now to the ticket, with its history entry.
+        Public Sub AddAttachment(ByVal attachment As Linq.TicketAttachment)
+            attachment.UploadedBy = userName
+            attachment.UploadedDate = DateTime.Now
+            context.InsertAttachment(attachment)
+            context.InsertComment(New Linq.TicketComment With {.TicketId = attachment.TicketId, .CommentedBy = userName,
+                .CommentedDate = attachment.UploadedDate, .CommentEvent = "added the attachment " & attachment.FileName})
+        End Sub
+
         Private Function IsOwner(ByVal ticket As Linq.Ticket) As Boolean
             Return String.Equals(ticket.Owner, userName, StringComparison.OrdinalIgnoreCase)
         End Function

@@ -1,0 +1,94 @@
+' New ticket (job 5) with the tags service, view ticket (job 6) and attachments (job 16), by a
+' newly registered submitter.
+<Collection("Site")>
+Public Class TicketTests
+    Private ReadOnly site As SiteFixture
+    Private ReadOnly browser As Browser
+    Private ReadOnly suffix As String = Guid.NewGuid().ToString("N").Substring(0, 8)
+
+    Public Sub New(ByVal site As SiteFixture)
+        Me.site = site
+        browser = New Browser(site)
+        browser.Get("/Login.aspx")
+        browser.PostBack(New Dictionary(Of String, String) From {{"ctl03$UserName", "tt" & suffix}, {"DisplayName", "Tess " & suffix}, {"ctl03$Password", "secret1!"},
+            {"ConfirmPassword", "secret1!"}, {"Email", "tt" & suffix & "@example.com"}, {"Question", "q"}, {"Answer", "a"}}, "StepNextButtonButton")
+    End Sub
+
+    ' Posts the new ticket form; returns the page's path and query.
+    Private Function CreateTicket(ByVal title As String, ByVal details As String, ByVal type As String, ByVal category As String, ByVal tags As String) As String
+        browser.Get("/NewTicket.aspx")
+        browser.PostBack(New Dictionary(Of String, String) From {{"TitleTextBox", title}, {"DetailsTextBox", details}, {"TypeDropDownList", type},
+            {"CategoryDropDownList", category}, {"PriorityDropDownList", ""}, {"TagsTextBox", tags}}, "CreateTicketButton")
+        Return New Uri(browser.Url).PathAndQuery
+    End Function
+
+    ' The page's text without tags and runs of white space.
+    Private Function PageText() As String
+        Return Regex.Replace(System.Net.WebUtility.HtmlDecode(Regex.Replace(browser.Html, "<script.*?</script>|<[^>]+>", " ", RegexOptions.Singleline)), "\s+", " ")
+    End Function
+
+    <Fact>
+    Public Sub EmptyTitleOrDetailsAreRefusedThenTicketsOpenOnTheirIds()
+        Assert.Equal("/NewTicket.aspx", CreateTicket("", "It jams.", "Problem", "Hardware", "printer"))
+        Assert.Contains("Please enter a title.", browser.Html)
+        Assert.Equal("/NewTicket.aspx", CreateTicket("Printer " & suffix, "", "Problem", "Hardware", "printer"))
+        Assert.Contains("Please include some details.", browser.Html)
+
+        Dim first As String = CreateTicket("Printer " & suffix, "It jams.", "Problem", "Hardware", "printer")
+        Assert.Contains("Printer " & suffix & " (#", PageText())
+        Dim second As String = CreateTicket("VPN " & suffix, "It drops.", "Question", "Network", "vpn, remote")
+        Assert.Matches("^/ViewTicket\.aspx\?id=\d+$", second)
+        Assert.NotEqual(first, second)
+        Assert.Contains("VPN " & suffix & " (#" & second.Split("="c)(1) & ") Type: Question Status: Active Category: Network Owned by: Tess " & suffix, PageText())
+    End Sub
+
+    <Fact>
+    Public Sub TagServiceOffersKnownTagsStartingWithTheText()
+        CreateTicket("Tags " & suffix, "Some.", "Problem", "Hardware", "x" & suffix & "b, x" & suffix & "a, other")
+        Dim ask As Func(Of String, Integer, String) = Function(prefix, count) browser.Send(site.BaseUrl & "/Services/TagsAutoComplete.asmx/GetTagCompletionList",
+            "application/json; charset=utf-8", Encoding.UTF8.GetBytes("{""prefixText"":""" & prefix & """,""count"":" & count & "}"))
+        Assert.Equal("{""d"":[""x" & suffix & "a"",""x" & suffix & "b""]}", ask("X" & suffix.ToUpperInvariant(), 10))
+        Assert.Equal("{""d"":[""x" & suffix & "a""]}", ask("x" & suffix, 1))
+    End Sub
+
+    <Fact>
+    Public Sub TicketShowsItsFieldsAndUnknownIdsShowAMessage()
+        Dim path As String = CreateTicket("Screen " & suffix, "It flickers" & vbLf & "a lot & often.", "Request", "Software", "screen")
+        Assert.Contains("Screen " & suffix & " (#" & path.Split("="c)(1) & ") Type: Request Status: Active Category: Software Owned by: Tess " & suffix &
+            " Priority: Assigned to: Created by: Tess " & suffix, PageText())
+        Assert.Contains("Tags: screen ", PageText())
+        Assert.Contains("It flickers" & vbLf & "a lot &amp; often.", browser.Html)
+        Assert.Contains("History Tess " & suffix & " created the ticket - ", PageText())
+
+        For Each query As String In {"?id=999999", "", "?id=abc"}
+            browser.Get("/ViewTicket.aspx" & query)
+            Assert.Contains("The ticket could not be found.", browser.Html)
+            Assert.DoesNotContain("History", browser.Html)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub FilesAreUploadedListedDownloadedAndDeleted()
+        CreateTicket("Files " & suffix, "See the logs.", "Problem", "Software", "")
+        Dim one As Byte() = Encoding.UTF8.GetBytes("first log" & vbCrLf & "é" & suffix)
+        Dim two As Byte() = Encoding.UTF8.GetBytes("second log " & suffix)
+        browser.PostBack(Nothing, "UploadFile", upload:=Tuple.Create("FileUploader", "one.log", one))
+        browser.PostBack(Nothing, "UploadFile", upload:=Tuple.Create("FileUploader", "two.log", two))
+        Dim page As String = browser.Url
+        Assert.Matches("one\.log - Tess " & suffix & " : \d+/\d+/\d+ two\.log - Tess " & suffix & " : \d+/\d+/\d+ History Tess " & suffix &
+            " added the attachment two\.log - .* Tess " & suffix & " added the attachment one\.log - .* created the ticket", PageText())
+
+        Dim links As List(Of String) = Regex.Matches(browser.Html, "href=""(/Attachment\.ashx\?fileId=\d+)""").Cast(Of Match)().Select(Function(m) m.Groups(1).Value).ToList()
+        browser.Get(links(0))
+        Assert.Equal(one, Encoding.UTF8.GetBytes(browser.Html))
+        browser.Get(links(1))
+        Assert.Equal(two, Encoding.UTF8.GetBytes(browser.Html))
+
+        browser.Send(page, Nothing, Nothing)
+        browser.PostBack(Nothing, "AttachmentRemoveButton_0")
+        Assert.DoesNotContain("one.log - Tess", PageText())
+        Assert.Contains("two.log - Tess", PageText())
+        browser.Get(links(0))
+        Assert.DoesNotContain("first log", browser.Html)
+    End Sub
+End Class
