@@ -4,7 +4,7 @@ Namespace TicketDesk
 
         Protected WithEvents form1 As HtmlForm
 
-        Protected Sub Page_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+        Protected Sub Page_Load(ByVal sender As Object, ByVal e As EventArgs)
             Response.Redirect("~/TicketCenter.aspx")
         End Sub
     End Class

@@ -32,7 +32,7 @@ Namespace TicketDesk
         Protected WithEvents UserAccountAccordion As AjaxControlToolkit.Accordion
         Protected WithEvents UpdatePanelMyAccount As UpdatePanel
 
-        Protected Sub Page_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+        Protected Sub Page_Load(ByVal sender As Object, ByVal e As EventArgs)
             If Not IsPostBack Then
                 DisplayName.Text = CStr(HttpContext.Current.Profile.GetPropertyValue("DisplayName"))
                 Email.Text = Membership.GetUser().Email

@@ -9,7 +9,7 @@ Namespace TicketDesk
         Protected WithEvents UserRolesPanel As System.Web.UI.WebControls.Panel
         Protected WithEvents MessageLabel As System.Web.UI.WebControls.Label
 
-        Protected Sub Page_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+        Protected Sub Page_Load(ByVal sender As Object, ByVal e As EventArgs)
             If Not IsPostBack Then ShowUsers()
         End Sub
 

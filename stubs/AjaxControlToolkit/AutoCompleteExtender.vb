@@ -24,7 +24,7 @@ Public Class AutoCompleteExtender
             "if(t.autoComplete)return;t.autoComplete=true;" &
             "var url=" & Js(ResolveUrl(ServicePath) & "/" & ServiceMethod) & ",delims=" & Js(If(DelimiterCharacters, "")) & "," &
             "cache=" & If(EnableCaching, "{}", "null") & ",timer=null,sel=-1,items=[];" &
-            "var list=document.createElement('ul');list.style.cssText='display:none;margin:0;padding:0;list-style:none;background:#fff;border:1px solid #808080';" &
+            "var list=document.createElement('ul');list.style.cssText='display:none;position:absolute;z-index:1000;margin:0;padding:0;list-style:none;background:#fff;border:1px solid #808080';" &
             "t.parentNode.insertBefore(list,t.nextSibling);" &
             "function parts(){var v=t.value,i=-1;for(var k=0;k<delims.length;k++)i=Math.max(i,v.lastIndexOf(delims.charAt(k)));" &
             "var last=v.substring(i+1),lead=last.match(/^\s*/)[0];return {before:v.substring(0,i+1)+lead,prefix:last.substring(lead.length)};}" &

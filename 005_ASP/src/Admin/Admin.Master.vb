@@ -8,7 +8,7 @@ Namespace TicketDesk.Admin
         Protected WithEvents UsersLinkContainer As System.Web.UI.HtmlControls.HtmlGenericControl
         Protected WithEvents AdminContentPlaceHolder As System.Web.UI.WebControls.ContentPlaceHolder
 
-        Protected Sub Page_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+        Protected Sub Page_Load(ByVal sender As Object, ByVal e As EventArgs)
             UsersLinkContainer.Visible = (TicketDesk.Engine.SecurityManager.SecurityMode = "SQL")
         End Sub
     End Class

@@ -4,7 +4,7 @@ Namespace TicketDesk.Admin
 
         Protected WithEvents UsersTool As HtmlTableCell
 
-        Protected Sub Page_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+        Protected Sub Page_Load(ByVal sender As Object, ByVal e As EventArgs)
             UsersTool.Visible = (TicketDesk.Engine.SecurityManager.SecurityMode = "SQL")
         End Sub
     End Class

@@ -15,7 +15,7 @@ Namespace TicketDesk.Controls
         Public Property TicketId As Integer
 
         ' Opens with the ticket's current details.
-        Private Sub Page_PreRender(ByVal sender As Object, ByVal e As EventArgs) Handles Me.PreRender
+        Protected Sub Page_PreRender(ByVal sender As Object, ByVal e As EventArgs)
             If Not IsPostBack Then
                 Using context As New Engine.Linq.TicketDataDataContext()
                     EditDetailsControl.Details = context.Tickets.Single(Function(t) t.TicketId = TicketId).Details
