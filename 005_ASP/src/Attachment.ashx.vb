@@ -18,7 +18,7 @@ Namespace TicketDesk
                 If attachment Is Nothing Then Throw New HttpException(404, "The attachment could not be found.")
                 context.Response.ContentType = attachment.FileType
                 context.Response.AddHeader("Content-Disposition", "attachment; filename=""" & attachment.FileName & """")
-                context.Response.BinaryWrite(attachment.FileContents)
+                context.Response.BinaryWrite(data.GetAttachmentContents(fileId))
             End Using
         End Sub
     End Class

@@ -35,9 +35,9 @@ Namespace TicketDesk.Engine.Linq
 
         Public ReadOnly Property TicketAttachments() As IQueryable(Of TicketAttachment)
             Get
-                Return Table("SELECT FileId, TicketId, FileName, FileSize, FileType, UploadedBy, UploadedDate, FileContents FROM TicketAttachments",
+                Return Table("SELECT FileId, TicketId, FileName, FileSize, FileType, UploadedBy, UploadedDate FROM TicketAttachments",
                     Function(r) New TicketAttachment With {.FileId = r.GetInt32(0), .TicketId = r.GetInt32(1), .FileName = Text(r, 2), .FileSize = r.GetInt32(3),
-                        .FileType = Text(r, 4), .UploadedBy = Text(r, 5), .UploadedDate = r.GetDateTime(6), .FileContents = If(r.IsDBNull(7), Nothing, DirectCast(r.GetValue(7), Byte()))})
+                        .FileType = Text(r, 4), .UploadedBy = Text(r, 5), .UploadedDate = r.GetDateTime(6)})
             End Get
         End Property
 
@@ -104,6 +104,14 @@ Namespace TicketDesk.Engine.Linq
                      attachment.FileId = CInt(Run(connection, "SELECT last_insert_rowid()"))
                  End Sub)
             Return attachment.FileId
+        End Function
+
+        ' The bytes of one attachment (the TicketAttachments rows leave them out).
+        Public Function GetAttachmentContents(ByVal fileId As Integer) As Byte()
+            Using connection As New Mono.Data.Sqlite.SqliteConnection(connectionString)
+                connection.Open()
+                Return TryCast(Run(connection, "SELECT FileContents FROM TicketAttachments WHERE FileId = @p0", fileId), Byte())
+            End Using
         End Function
 
         Public Sub DeleteAttachment(ByVal fileId As Integer)
