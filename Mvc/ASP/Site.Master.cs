@@ -189,11 +189,15 @@ namespace ASP
         }
         
         private void @__Render__control1(System.Web.UI.HtmlTextWriter @__w, System.Web.UI.Control parameterContainer) {
-            @__w.Write("<!DOCTYPE html PUBLIC \"-//W3C//DTD XHTML 1.0 Strict//EN\" \"http://www.w3.org/TR/xhtml1/DTD/xhtml1-strict.dtd\">\r\n<html xmlns=\"http://www.w3.org/1999/xhtml\">\r\n<head>\r\n    <title>");
+            @__w.Write("<!DOCTYPE html PUBLIC \"-//W3C//DTD XHTML 1.0 Strict//EN\" \"http://www.w3.org/TR/xhtml1/DTD/xhtml1-strict.dtd\">\r\n<html xmlns=\"http://www.w3.org/1999/xhtml\">\r\n<head>\r\n    <meta http-equiv=\"Content-Type\" content=\"text/html; charset=utf-8\" />\r\n    <title>");
             parameterContainer.Controls[0].RenderControl(@__w);
             @__w.Write("</title>\r\n    <link href=\"");
             @__w.Write(Url.Content("~/App_Themes/TicketDeskTheme/TicketDesk.css"));
-            @__w.Write("\" rel=\"stylesheet\" type=\"text/css\" />\r\n    ");
+            @__w.Write("\" rel=\"stylesheet\" type=\"text/css\" />\r\n    <script src=\"");
+            @__w.Write(Url.Content("~/Scripts/jquery-1.10.2.min.js"));
+            @__w.Write("\" type=\"text/javascript\"></script>\r\n    <script src=\"");
+            @__w.Write(Url.Content("~/Scripts/jquery.corner.js"));
+            @__w.Write("\" type=\"text/javascript\"></script>\r\n    ");
             parameterContainer.Controls[1].RenderControl(@__w);
             @__w.Write("\r\n</head>\r\n<body>\r\n    <div class=\"page\">\r\n        ");
             parameterContainer.Controls[2].RenderControl(@__w);

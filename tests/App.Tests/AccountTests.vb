@@ -30,10 +30,11 @@ Public Class AccountTests
     End Function
 
     <Fact>
-    Public Sub StartPageSendsTheUserOnToTheTicketCenter()
+    Public Sub StartAddressLeadsTheVisitorThroughTheLoginToTheTicketCenter()
         Dim browser As New Browser(site)
-        browser.LogIn("admin", "admin123")
-        browser.Get("/Default.aspx")
+        browser.Get("/")
+        Assert.Contains("/Login.aspx?ReturnUrl=", browser.Url)
+        browser.PostBack(New Dictionary(Of String, String) From {{"LoginForm$UserName", "admin"}, {"LoginForm$Password", "admin123"}}, "LoginButton")
         Assert.EndsWith("/TicketCenter.aspx", browser.Url)
     End Sub
 

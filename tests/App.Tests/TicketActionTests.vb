@@ -117,7 +117,7 @@ Public Class TicketActionTests
                       o & " created the ticket: "}, History(staff))
     End Sub
 
-    ' The "-" item and an empty required comment show their validators and change nothing.
+    ' The "-" item and an empty required comment show their validators; they and a blank comment change nothing.
     <Fact>
     Public Sub MissingChoiceOrCommentIsRefused()
         staff.Get(ticketPath)
@@ -126,6 +126,7 @@ Public Class TicketActionTests
         Assert.Contains("AssignPopupControl_CompareValidator3", staff.Html)
         Act(staff, "ForceCloseTicketPopupControl", "_ForceCloseTicketButton", "")
         Assert.Contains("ForceCloseTicketPopupControl_CommentsRequiredValidator", staff.Html)
+        Act(staff, "ForceCloseTicketPopupControl", "_ForceCloseTicketButton", "   ")
         staff.Get(ticketPath)
         Assert.Contains("Status: Active", Shown(staff))
         Assert.Single(History(staff))

@@ -29,7 +29,7 @@ Public Class TicketTests
 
     <Fact>
     Public Sub EmptyTitleOrDetailsAreRefusedThenTicketsOpenOnTheirIds()
-        Assert.Equal("/NewTicket.aspx", CreateTicket("", "It jams.", "Problem", "Hardware", "printer"))
+        Assert.Equal("/NewTicket.aspx", CreateTicket("   ", "It jams.", "Problem", "Hardware", "printer"))
         Assert.Contains("Please enter a title.", browser.Html)
         Assert.Equal("/NewTicket.aspx", CreateTicket("Printer " & suffix, "", "Problem", "Hardware", "printer"))
         Assert.Contains("Please include some details.", browser.Html)
@@ -40,6 +40,14 @@ Public Class TicketTests
         Assert.Matches("^/ViewTicket\.aspx\?id=\d+$", second)
         Assert.NotEqual(first, second)
         Assert.Contains("VPN " & suffix & " (#" & second.Split("="c)(1) & ") Type: Question Status: Active Category: Network Owned by: Tess " & suffix, PageText())
+    End Sub
+
+    ' What a user types beyond ASCII comes back as typed, on a page that declares UTF-8.
+    <Fact>
+    Public Sub NonAsciiTitleIsShownAsTyped()
+        CreateTicket("Café naïve € " & suffix, "Ça marche.", "Problem", "Software", "")
+        Assert.Contains("Café naïve € " & suffix & " (#", PageText())
+        Assert.Matches("(?s)<head[^>]*>.*charset=utf-8.*</head>", browser.Html)
     End Sub
 
     <Fact>

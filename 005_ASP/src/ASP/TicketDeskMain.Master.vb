@@ -45,6 +45,7 @@ Namespace ASP
             Dim head As New System.Web.UI.HtmlControls.HtmlHead("head")
             head.ID = "Head1"
             Dim parser As IParserAccessor = head
+            parser.AddParsedSubObject(New LiteralControl("<meta http-equiv=""Content-Type"" content=""text/html; charset=utf-8"" />"))
             Dim title As New System.Web.UI.HtmlControls.HtmlTitle()
             parser.AddParsedSubObject(title)
             Return head

@@ -60,8 +60,11 @@ Namespace TicketDesk.Engine
             Return (IsOwner(ticket) OrElse isStaff) AndAlso (ticket.CurrentStatus = Resolved OrElse ticket.CurrentStatus = Closed)
         End Function
 
-        ' Saves a new Active ticket owned and created by the user; returns its id.
+        ' Saves a new Active ticket owned and created by the user; returns its id. A blank title or
+        ' details throws, with the message the form's validator shows.
         Public Function Create(ByVal ticket As Linq.Ticket) As Integer
+            If String.IsNullOrWhiteSpace(ticket.Title) Then Throw New ArgumentException("Please enter a title.")
+            If String.IsNullOrWhiteSpace(ticket.Details) Then Throw New ArgumentException("Please include some details.")
             Dim now As DateTime = DateTime.Now
             ticket.CurrentStatus = Active
             ticket.Owner = userName
@@ -83,7 +86,7 @@ Namespace TicketDesk.Engine
         End Function
 
         Public Function ChangeDetails(ByVal ticket As Linq.Ticket, ByVal details As String, ByVal comment As String) As Boolean
-            If Not CanChangeDetails(ticket) OrElse String.IsNullOrEmpty(details) Then Return False
+            If Not CanChangeDetails(ticket) OrElse String.IsNullOrWhiteSpace(details) Then Return False
             ticket.Details = details
             Return Save(ticket, "changed the details", comment)
         End Function
@@ -147,7 +150,7 @@ Namespace TicketDesk.Engine
 
         ' The status changes whose comment is required.
         Private Function SetStatus(ByVal ticket As Linq.Ticket, ByVal status As String, ByVal commentEvent As String, ByVal comment As String) As Boolean
-            If String.IsNullOrEmpty(comment) Then Return False
+            If String.IsNullOrWhiteSpace(comment) Then Return False
             ticket.CurrentStatus = status
             Return Save(ticket, commentEvent, comment)
         End Function
