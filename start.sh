@@ -37,7 +37,6 @@ http {
   }
 }
 CONF
-export MONO_IOMAP=all
 fastcgi-mono-server4 /applications=/:"$site" /socket=tcp:127.0.0.1:$FCGI_PORT > "$run/fastcgi.log" 2>&1 &
 fcgi=$!
 nginx -c "$run/nginx.conf" &

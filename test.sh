@@ -4,6 +4,5 @@ set -eu
 here=$(cd "$(dirname "$0")" && pwd)
 bash "$here/install.sh"
 bash "$here/build.sh"
-export MONO_IOMAP=all
 dotnet test "$here/tests/App.Tests/App.Tests.vbproj" -nologo
 dotnet test "$here/tests/Mvc.Tests/Mvc.Tests.csproj" -nologo

@@ -13,8 +13,8 @@ Namespace TicketDesk
         Public Sub ProcessRequest(ByVal context As HttpContext) Implements IHttpHandler.ProcessRequest
             Dim fileId As Integer
             Integer.TryParse(context.Request.QueryString("fileId"), fileId)
-            Using data As New TicketDesk.Engine.Linq.TicketDataDataContext()
-                Dim attachment As TicketDesk.Engine.Linq.TicketAttachment = data.TicketAttachments.FirstOrDefault(Function(a) a.FileId = fileId)
+            Using data As New Engine.Linq.TicketDataDataContext()
+                Dim attachment As Engine.Linq.TicketAttachment = data.TicketAttachments.FirstOrDefault(Function(a) a.FileId = fileId)
                 If attachment Is Nothing Then Throw New HttpException(404, "The attachment could not be found.")
                 context.Response.ContentType = attachment.FileType
                 context.Response.AddHeader("Content-Disposition", "attachment; filename=""" & attachment.FileName & """")

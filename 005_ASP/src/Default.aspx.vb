@@ -1,6 +1,6 @@
 Namespace TicketDesk
     Public Class _Default
-        Inherits System.Web.UI.Page
+        Inherits Page
 
         Protected WithEvents form1 As HtmlForm
 

@@ -1,15 +1,15 @@
 Namespace TicketDesk
     Public Class Login
-        Inherits System.Web.UI.Page
+        Inherits Page
 
         Protected WithEvents LoginForm As System.Web.UI.WebControls.Login
-        Protected WithEvents CreateUserForm As System.Web.UI.WebControls.CreateUserWizard
+        Protected WithEvents CreateUserForm As CreateUserWizard
 
         ' Puts the new user in the submitters role with the display name given, then logs them in
         ' and sends them on to the page they asked for.
         Protected Sub CreateUserForm_CreatedUser(ByVal sender As Object, ByVal e As EventArgs)
             Dim userName As String = CreateUserForm.UserName
-            Roles.AddUserToRole(userName, TicketDesk.Engine.SecurityManager.TicketSubmittersRoleName)
+            Roles.AddUserToRole(userName, Engine.SecurityManager.TicketSubmittersRoleName)
             Dim profile As ProfileBase = ProfileBase.Create(userName)
             Dim displayName As TextBox = CType(CreateUserForm.CreateUserStep.ContentTemplateContainer.FindControl("DisplayName"), TextBox)
             profile.SetPropertyValue("DisplayName", displayName.Text)

@@ -1,6 +1,6 @@
 Namespace TicketDesk
     Public Class MyAccount
-        Inherits System.Web.UI.Page
+        Inherits Page
 
         Protected WithEvents ScriptManager1 As ScriptManager
         Protected WithEvents Label1 As Label

@@ -1,6 +1,6 @@
 Namespace TicketDesk
     Public Class TicketCenter1
-        Inherits System.Web.UI.MasterPage
+        Inherits MasterPage
 
         Protected WithEvents UnassignedTicketsMenuLink As HyperLink
         Protected WithEvents AssignedTicketsMenuLink As HyperLink

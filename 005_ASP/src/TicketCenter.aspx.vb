@@ -1,6 +1,6 @@
 Namespace TicketDesk
     Public Class TicketCenter
-        Inherits System.Web.UI.Page
+        Inherits Page
 
         Protected WithEvents StatusDropDownList As DropDownList
         Protected WithEvents StatusPanel As Panel

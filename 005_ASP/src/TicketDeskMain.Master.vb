@@ -1,12 +1,12 @@
 Namespace TicketDesk
     Public Class TicketDeskMain
-        Inherits System.Web.UI.MasterPage
+        Inherits MasterPage
 
         Protected WithEvents MainContentPlaceHolder As ContentPlaceHolder
         Protected WithEvents AdminLinkContainer As HtmlGenericControl
 
         Protected Sub Page_Load(ByVal sender As Object, ByVal e As EventArgs)
-            AdminLinkContainer.Visible = TicketDesk.Engine.SecurityManager.IsAdministrator
+            AdminLinkContainer.Visible = Engine.SecurityManager.IsAdministrator
         End Sub
 
         ' Renders without indenting: Mono's writer puts its indent tabs into a multi-line text box's text.

@@ -1,13 +1,13 @@
 Namespace TicketDesk
     Public Class UserRoles
-        Inherits System.Web.UI.Page
+        Inherits Page
 
-        Protected WithEvents UserListBox As System.Web.UI.WebControls.ListBox
-        Protected WithEvents UserRolesList As System.Web.UI.WebControls.CheckBoxList
-        Protected WithEvents DeleteUserButton As System.Web.UI.WebControls.Button
+        Protected WithEvents UserListBox As ListBox
+        Protected WithEvents UserRolesList As CheckBoxList
+        Protected WithEvents DeleteUserButton As Button
         Protected WithEvents DeleteUserConfirm As AjaxControlToolkit.ConfirmButtonExtender
-        Protected WithEvents UserRolesPanel As System.Web.UI.WebControls.Panel
-        Protected WithEvents MessageLabel As System.Web.UI.WebControls.Label
+        Protected WithEvents UserRolesPanel As Panel
+        Protected WithEvents MessageLabel As Label
 
         Protected Sub Page_Load(ByVal sender As Object, ByVal e As EventArgs)
             If Not IsPostBack Then ShowUsers()

@@ -1,8 +1,8 @@
 Namespace TicketDesk
     Public Class ViewTicket
-        Inherits System.Web.UI.Page
+        Inherits Page
 
         Protected WithEvents ScriptManager1 As ScriptManager
-        Protected WithEvents DisplayTicketView As TicketDesk.Controls.DisplayTicket
+        Protected WithEvents DisplayTicketView As Controls.DisplayTicket
     End Class
 End Namespace

@@ -44,12 +44,12 @@ Public Class Accordion
         End Get
     End Property
 
-    Private Function HeaderClass(selected As Boolean) As String
+    Private Function HeaderClass(ByVal selected As Boolean) As String
         If selected AndAlso Not String.IsNullOrEmpty(HeaderSelectedCssClass) Then Return HeaderSelectedCssClass
         Return HeaderCssClass
     End Function
 
-    Protected Overrides Sub OnPreRender(e As EventArgs)
+    Protected Overrides Sub OnPreRender(ByVal e As EventArgs)
         MyBase.OnPreRender(e)
         Dim ids As New List(Of String)
         For Each pane As AccordionPane In PaneList
@@ -64,7 +64,7 @@ Public Class Accordion
         ScriptManager.RegisterStartupScript(Me, GetType(Accordion), ClientID, script, True)
     End Sub
 
-    Protected Overrides Sub RenderContents(writer As HtmlTextWriter)
+    Protected Overrides Sub RenderContents(ByVal writer As HtmlTextWriter)
         writer.AddAttribute(HtmlTextWriterAttribute.Type, "hidden")
         writer.AddAttribute(HtmlTextWriterAttribute.Id, ClientID & "_SelectedIndex")
         writer.AddAttribute(HtmlTextWriterAttribute.Name, UniqueID)
@@ -85,7 +85,7 @@ Public Class Accordion
         Next
     End Sub
 
-    Private Function LoadPostData(postDataKey As String, postCollection As System.Collections.Specialized.NameValueCollection) As Boolean Implements IPostBackDataHandler.LoadPostData
+    Private Function LoadPostData(ByVal postDataKey As String, ByVal postCollection As System.Collections.Specialized.NameValueCollection) As Boolean Implements IPostBackDataHandler.LoadPostData
         Dim posted As Integer
         If Integer.TryParse(postCollection(postDataKey), NumberStyles.Integer, CultureInfo.InvariantCulture, posted) Then SelectedIndex = posted
         Return False
@@ -94,7 +94,7 @@ Public Class Accordion
     Private Sub RaisePostDataChangedEvent() Implements IPostBackDataHandler.RaisePostDataChangedEvent
     End Sub
 
-    Private Shared Function Js(value As String) As String
+    Private Shared Function Js(ByVal value As String) As String
         Return HttpUtility.JavaScriptStringEncode(value, True)
     End Function
 End Class
@@ -113,7 +113,7 @@ Public Class AccordionPane
     Public Property Content As ITemplate
 
     ' The templates are built at Init, so the controls in them take part in view state and postback.
-    Protected Overrides Sub OnInit(e As EventArgs)
+    Protected Overrides Sub OnInit(ByVal e As EventArgs)
         MyBase.OnInit(e)
         EnsureChildControls()
     End Sub
@@ -131,11 +131,11 @@ End Class
 Public Class AccordionPaneCollection
     Private ReadOnly _owner As Accordion
 
-    Friend Sub New(owner As Accordion)
+    Friend Sub New(ByVal owner As Accordion)
         _owner = owner
     End Sub
 
-    Public Sub Add(pane As AccordionPane)
+    Public Sub Add(ByVal pane As AccordionPane)
         _owner.Controls.Add(pane)
     End Sub
 End Class

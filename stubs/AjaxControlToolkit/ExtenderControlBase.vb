@@ -8,7 +8,7 @@ Public MustInherit Class ExtenderControlBase
     ' Accepted; no client script looks the behaviour up by this name.
     Public Property BehaviorID As String
 
-    Protected Overrides Function GetScriptDescriptors(targetControl As Control) As IEnumerable(Of ScriptDescriptor)
+    Protected Overrides Function GetScriptDescriptors(ByVal targetControl As Control) As IEnumerable(Of ScriptDescriptor)
         Return New ScriptDescriptor() {}
     End Function
 
@@ -16,8 +16,8 @@ Public MustInherit Class ExtenderControlBase
         Return New ScriptReference() {}
     End Function
 
-    Protected Overrides Sub OnPreRender(e As EventArgs)
-        ' Checks TargetControlID and the ScriptManager, as the toolkit did.
+    Protected Overrides Sub OnPreRender(ByVal e As EventArgs)
+        ' Checks TargetControlID and the ScriptManager.
         MyBase.OnPreRender(e)
         ScriptManager.RegisterStartupScript(Me, GetType(ExtenderControlBase), ClientID, "(function(){" & GetScript() & "})();", True)
     End Sub
@@ -26,22 +26,22 @@ Public MustInherit Class ExtenderControlBase
     Protected MustOverride Function GetScript() As String
 
     ' The client id of a control named by id beside the extender, as a JavaScript string (null if none).
-    Protected Function ClientIdOf(id As String) As String
+    Protected Function ClientIdOf(ByVal id As String) As String
         If String.IsNullOrEmpty(id) Then Return "null"
         Dim found As Control = FindControl(id)
         If found Is Nothing Then Throw New InvalidOperationException("The control '" & id & "' named by '" & Me.ID & "' could not be found.")
         Return Js(found.ClientID)
     End Function
 
-    Protected Shared Function Js(value As String) As String
+    Protected Shared Function Js(ByVal value As String) As String
         Return HttpUtility.JavaScriptStringEncode(value, True)
     End Function
 
-    Protected Shared Function Js(value As Boolean) As String
+    Protected Shared Function Js(ByVal value As Boolean) As String
         Return If(value, "true", "false")
     End Function
 
-    Protected Shared Function Js(value As Integer) As String
+    Protected Shared Function Js(ByVal value As Integer) As String
         Return value.ToString(CultureInfo.InvariantCulture)
     End Function
 End Class

@@ -43,7 +43,7 @@ Public Class ReorderList
             Dim value As Object = ViewState("EditItemIndex")
             Return If(value Is Nothing, -1, CInt(value))
         End Get
-        Set(value As Integer)
+        Set(ByVal value As Integer)
             ViewState("EditItemIndex") = value
         End Set
     End Property
@@ -58,7 +58,7 @@ Public Class ReorderList
         End Get
     End Property
 
-    Protected Overrides Function CreateChildControls(dataSource As IEnumerable, dataBinding As Boolean) As Integer
+    Protected Overrides Function CreateChildControls(ByVal dataSource As IEnumerable, ByVal dataBinding As Boolean) As Integer
         _items.Clear()
         If ShowInsertItem AndAlso InsertItemTemplate IsNot Nothing Then
             Dim insertItem As New ReorderListItem(Nothing, -1)
@@ -83,7 +83,7 @@ Public Class ReorderList
         Return index
     End Function
 
-    Protected Overrides Function OnBubbleEvent(source As Object, args As EventArgs) As Boolean
+    Protected Overrides Function OnBubbleEvent(ByVal source As Object, ByVal args As EventArgs) As Boolean
         Dim e As ReorderListCommandEventArgs = TryCast(args, ReorderListCommandEventArgs)
         If e Is Nothing Then Return False
         Select Case e.CommandName.ToLowerInvariant()
@@ -100,13 +100,13 @@ Public Class ReorderList
     End Function
 
     ' Called while an item row renders: the links that move item index one place up or down.
-    Friend Sub RenderReorderLinks(writer As HtmlTextWriter, index As Integer)
+    Friend Sub RenderReorderLinks(ByVal writer As HtmlTextWriter, ByVal index As Integer)
         If Not AllowReorder Then Return
         If index > 0 Then RenderReorderLink(writer, index, index - 1, "Move up", "&#9650;")
         If index < _items.Count - 1 Then RenderReorderLink(writer, index, index + 1, "Move down", "&#9660;")
     End Sub
 
-    Private Sub RenderReorderLink(writer As HtmlTextWriter, oldIndex As Integer, newIndex As Integer, title As String, text As String)
+    Private Sub RenderReorderLink(ByVal writer As HtmlTextWriter, ByVal oldIndex As Integer, ByVal newIndex As Integer, ByVal title As String, ByVal text As String)
         Dim argument As String = oldIndex.ToString(CultureInfo.InvariantCulture) & ":" & newIndex.ToString(CultureInfo.InvariantCulture)
         writer.AddAttribute(HtmlTextWriterAttribute.Href, Page.ClientScript.GetPostBackClientHyperlink(Me, argument, True))
         writer.AddAttribute(HtmlTextWriterAttribute.Title, title)
@@ -115,7 +115,7 @@ Public Class ReorderList
         writer.RenderEndTag()
     End Sub
 
-    Private Sub RaisePostBackEvent(eventArgument As String) Implements IPostBackEventHandler.RaisePostBackEvent
+    Private Sub RaisePostBackEvent(ByVal eventArgument As String) Implements IPostBackEventHandler.RaisePostBackEvent
         Page.ClientScript.ValidateEvent(UniqueID, eventArgument)
         Dim indexes As String() = eventArgument.Split(":"c)
         Dim oldIndex As Integer = Integer.Parse(indexes(0), CultureInfo.InvariantCulture)
@@ -135,7 +135,7 @@ Public Class ReorderListItem
     Friend ReadOnly Handle As New PlaceHolder()
     Friend ReadOnly Content As New PlaceHolder()
 
-    Friend Sub New(dataItem As Object, itemIndex As Integer)
+    Friend Sub New(ByVal dataItem As Object, ByVal itemIndex As Integer)
         MyBase.New(HtmlTextWriterTag.Tr)
         _dataItem = dataItem
         _itemIndex = itemIndex
@@ -168,14 +168,14 @@ Public Class ReorderListItem
     End Property
 
     ' Commands of the buttons in the row go up to the list with this row.
-    Protected Overrides Function OnBubbleEvent(source As Object, args As EventArgs) As Boolean
+    Protected Overrides Function OnBubbleEvent(ByVal source As Object, ByVal args As EventArgs) As Boolean
         Dim e As CommandEventArgs = TryCast(args, CommandEventArgs)
         If e Is Nothing Then Return False
         RaiseBubbleEvent(Me, New ReorderListCommandEventArgs(e, Me))
         Return True
     End Function
 
-    Protected Overrides Sub RenderContents(writer As HtmlTextWriter)
+    Protected Overrides Sub RenderContents(ByVal writer As HtmlTextWriter)
         writer.RenderBeginTag(HtmlTextWriterTag.Td)
         Handle.RenderControl(writer)
         If _itemIndex >= 0 Then DirectCast(Parent, ReorderList).RenderReorderLinks(writer, _itemIndex)
@@ -191,7 +191,7 @@ Public Class ReorderListCommandEventArgs
 
     Private ReadOnly _item As ReorderListItem
 
-    Public Sub New(e As CommandEventArgs, item As ReorderListItem)
+    Public Sub New(ByVal e As CommandEventArgs, ByVal item As ReorderListItem)
         MyBase.New(e)
         _item = item
     End Sub
@@ -210,7 +210,7 @@ Public Class ReorderListItemReorderEventArgs
     Private ReadOnly _oldIndex As Integer
     Private ReadOnly _newIndex As Integer
 
-    Public Sub New(item As ReorderListItem, oldIndex As Integer, newIndex As Integer)
+    Public Sub New(ByVal item As ReorderListItem, ByVal oldIndex As Integer, ByVal newIndex As Integer)
         _item = item
         _oldIndex = oldIndex
         _newIndex = newIndex

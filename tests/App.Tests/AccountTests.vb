@@ -8,16 +8,10 @@ Public Class AccountTests
         Me.site = site
     End Sub
 
-    Private Const Wizard As String = "CreateUserForm$ctl03$"
-
-    ' Fills in the register form on Login.aspx and presses Create User.
+    ' A new browser that registers the user.
     Private Function Register(ByVal userName As String, ByVal password As String, Optional ByVal confirm As String = Nothing) As Browser
         Dim browser As New Browser(site)
-        browser.Get("/Login.aspx")
-        browser.PostBack(New Dictionary(Of String, String) From {
-            {Wizard & "UserName", userName}, {Wizard & "DisplayName", "Name of " & userName}, {Wizard & "Password", password},
-            {Wizard & "ConfirmPassword", If(confirm, password)}, {Wizard & "Email", userName & "@example.org"},
-            {Wizard & "Question", "Pet?"}, {Wizard & "Answer", "Cat"}}, "StepNextButtonButton")
+        browser.Register(userName, "Name of " & userName, password, confirm)
         Return browser
     End Function
 
@@ -98,7 +92,7 @@ Public Class AccountTests
 
     ' Picks the user in the page's list: the role check list shows; returns the roles checked.
     Private Shared Function PickUser(ByVal browser As Browser, ByVal userName As String) As String()
-        Dim list As String = Regex.Match(browser.Html, "name=""([^""]*\$UserListBox)""").Groups(1).Value
+        Dim list As String = browser.Field("UserListBox")
         browser.PostBack(New Dictionary(Of String, String) From {{list, userName}}, Nothing, list)
         Return CheckedRoles(browser)
     End Function

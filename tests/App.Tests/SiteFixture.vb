@@ -1,7 +1,6 @@
 Imports System.IO
 Imports System.Net
 Imports System.Net.Sockets
-Imports Xunit
 
 ' Starts the site the way the README does (start.sh) on free ports, once for all tests.
 Public Class SiteFixture
@@ -121,7 +120,7 @@ Public Class Browser
         Dim action As String = WebUtility.HtmlDecode(Attr(Regex.Match(Html, "<form[^>]*>", RegexOptions.IgnoreCase).Value, "action"))
         Dim target As New Uri(New Uri(Url), action)
         If upload IsNot Nothing Then
-            Dim fileField As String = Regex.Match(Html, "name=""([^""]*\$" & Regex.Escape(upload.Item1) & ")""").Groups(1).Value
+            Dim fileField As String = Field(upload.Item1)
             Dim parts As New IO.MemoryStream()
             Dim write As Action(Of String) = Sub(text) parts.Write(Encoding.UTF8.GetBytes(text), 0, Encoding.UTF8.GetByteCount(text))
             For Each f As KeyValuePair(Of String, String) In fields
@@ -165,6 +164,27 @@ Public Class Browser
         [Get]("/Login.aspx")
         PostBack(New Dictionary(Of String, String) From {{"LoginForm$UserName", userName}, {"LoginForm$Password", password}}, "LoginButton")
     End Sub
+
+    ' Fills in the register form on Login.aspx and presses Create User.
+    Public Sub Register(ByVal userName As String, ByVal displayName As String, ByVal password As String, Optional ByVal confirm As String = Nothing)
+        Const wizard As String = "CreateUserForm$ctl03$"
+        [Get]("/Login.aspx")
+        PostBack(New Dictionary(Of String, String) From {
+            {wizard & "UserName", userName}, {wizard & "DisplayName", displayName}, {wizard & "Password", password},
+            {wizard & "ConfirmPassword", If(confirm, password)}, {wizard & "Email", userName & "@example.org"},
+            {wizard & "Question", "Pet?"}, {wizard & "Answer", "Cat"}}, "StepNextButtonButton")
+    End Sub
+
+    ' The page's text without scripts, tags and runs of white space.
+    Public Function Text() As String
+        Return Regex.Replace(WebUtility.HtmlDecode(Regex.Replace(Html, "<script.*?</script>|<[^>]+>", " ", RegexOptions.Singleline)), "\s+", " ")
+    End Function
+
+    ' The postback name of the control whose name ends with $key: a field's name, or the target
+    ' of a link's __doPostBack.
+    Public Function Field(ByVal key As String) As String
+        Return Regex.Match(Html, "(?:name=""|__doPostBack\(&#39;)([^""&]*\$" & Regex.Escape(key) & ")[""&]").Groups(1).Value
+    End Function
 
     Public Shared Function Attr(ByVal tag As String, ByVal name As String) As String
         Dim m As Match = Regex.Match(tag, "\s" & name & "=""([^""]*)""", RegexOptions.IgnoreCase)

@@ -21,7 +21,7 @@ Public Class TicketActionTests
         Dim admin As New Browser(site)
         admin.LogIn("admin", "admin123")
         admin.Get("/Admin/UserRoles.aspx")
-        admin.PostBack(New Dictionary(Of String, String) From {{"UserListBox", staffName}}, Nothing, Field(admin, "UserListBox"))
+        admin.PostBack(New Dictionary(Of String, String) From {{"UserListBox", staffName}}, Nothing, admin.Field("UserListBox"))
         Dim box As String = Regex.Match(admin.Html, "name=""([^""]*)""[^>]*/><label for=""[^""]*"">HelpDesk<").Groups(1).Value
         admin.PostBack(New Dictionary(Of String, String) From {{box, "HelpDesk"}}, Nothing, box)
         owner.Get("/NewTicket.aspx")
@@ -31,20 +31,8 @@ Public Class TicketActionTests
 
     Private Function Register(ByVal name As String) As Browser
         Dim browser As New Browser(site)
-        browser.Get("/Login.aspx")
-        browser.PostBack(New Dictionary(Of String, String) From {{"ctl03$UserName", name}, {"DisplayName", "Name " & name}, {"ctl03$Password", "secret1!"},
-            {"ConfirmPassword", "secret1!"}, {"Email", name & "@example.com"}, {"Question", "q"}, {"Answer", "a"}}, "StepNextButtonButton")
+        browser.Register(name, "Name " & name, "secret1!")
         Return browser
-    End Function
-
-    ' The full name of the page's field whose name ends with $key.
-    Private Shared Function Field(ByVal browser As Browser, ByVal key As String) As String
-        Return Regex.Match(browser.Html, "name=""([^""]*\$" & Regex.Escape(key) & ")""").Groups(1).Value
-    End Function
-
-    ' The page's text, tags dropped and spaces collapsed.
-    Private Shared Function Shown(ByVal browser As Browser) As String
-        Return Regex.Replace(Regex.Replace(browser.Html, "<[^>]*>", " "), "\s+", " ")
     End Function
 
     ' The ticket's history, newest first: "who event: comment".
@@ -67,39 +55,39 @@ Public Class TicketActionTests
         Dim o As String = "Name " & ownerName, s As String = "Name " & staffName
         staff.Get(ticketPath)
         staff.PostBack(Nothing, "_ShowAssignButton")
-        staff.PostBack(New Dictionary(Of String, String) From {{"AssignDropDownList", staffName}, {Field(staff, "PriorityList"), "High"}, {"AssignPopupControl$CommentsTextBox", "On it."}}, "_AssignButton")
-        Assert.Contains("Priority: High", Shown(staff))
-        Assert.Contains("Assigned to: " & s, Shown(staff))
+        staff.PostBack(New Dictionary(Of String, String) From {{"AssignDropDownList", staffName}, {staff.Field("PriorityList"), "High"}, {"AssignPopupControl$CommentsTextBox", "On it."}}, "_AssignButton")
+        Assert.Contains("Priority: High", staff.Text())
+        Assert.Contains("Assigned to: " & s, staff.Text())
 
         Act(staff, "RequestMoreInfoPopupControl", "_MoreInfoButton", "Which printer?")
-        Assert.Contains("Status: More Info", Shown(staff))
+        Assert.Contains("Status: More Info", staff.Text())
 
         Act(owner, "ChangeDetailsPopupControl", "_ChangeDetailsButton", "", New Dictionary(Of String, String) From {{"DetailsTextBox", "The one by the door."}})
         Assert.Contains(">The one by the door.</div>", owner.Html)
         Act(owner, "ChangeTagsPopupControl", "_ChangeTagsButton", "Tagged.", New Dictionary(Of String, String) From {{"TagsTextBox", "printer, jam"}})
-        Assert.Contains("Tags: printer, jam", Shown(owner))
+        Assert.Contains("Tags: printer, jam", owner.Text())
 
         Act(staff, "ResolvePopupControl", "_ResolveButton", "Cleaned the roller.")
-        Assert.Contains("Status: Resolved", Shown(staff))
+        Assert.Contains("Status: Resolved", staff.Text())
         Act(owner, "ReOpenPopupControl", "_ReOpenButton", "Still jams.")
-        Assert.Contains("Status: Active", Shown(owner))
+        Assert.Contains("Status: Active", owner.Text())
         Act(staff, "ForceCloseTicketPopupControl", "_ForceCloseTicketButton", "Duplicate.")
-        Assert.Contains("Status: Closed", Shown(staff))
+        Assert.Contains("Status: Closed", staff.Text())
         Act(staff, "ReOpenPopupControl", "_ReOpenButton", "Not a duplicate.")
-        Assert.Contains("Status: Active", Shown(staff))
+        Assert.Contains("Status: Active", staff.Text())
         Act(staff, "ResolvePopupControl", "_ResolveButton", "New roller.")
-        Assert.Contains("Status: Resolved", Shown(staff))
+        Assert.Contains("Status: Resolved", staff.Text())
         Act(owner, "CloseTicketPopupControl", "_CloseTicketButton", "")
-        Assert.Contains("Status: Closed", Shown(owner))
+        Assert.Contains("Status: Closed", owner.Text())
 
         staff.Get(ticketPath)
         staff.PostBack(Nothing, "_ShowChangeOwnedByButton")
         staff.PostBack(New Dictionary(Of String, String) From {{"ChangeOwnedByDropDownList", staffName}}, "_ChangeOwnedByButton")
-        Assert.Contains("Owned by: " & s, Shown(staff))
+        Assert.Contains("Owned by: " & s, staff.Text())
 
         ' The ticket has a priority now: no priority row, none to pick.
         staff.PostBack(Nothing, "_ShowAssignButton")
-        Assert.Equal("", Field(staff, "PriorityList"))
+        Assert.Equal("", staff.Field("PriorityList"))
         staff.PostBack(New Dictionary(Of String, String) From {{"AssignDropDownList", staffName}}, "_AssignButton")
 
         Assert.Equal({s & " assigned the ticket to " & staffName & ": ",
@@ -122,13 +110,13 @@ Public Class TicketActionTests
     Public Sub MissingChoiceOrCommentIsRefused()
         staff.Get(ticketPath)
         staff.PostBack(Nothing, "_ShowAssignButton")
-        staff.PostBack(New Dictionary(Of String, String) From {{Field(staff, "PriorityList"), "High"}}, "_AssignButton")
+        staff.PostBack(New Dictionary(Of String, String) From {{staff.Field("PriorityList"), "High"}}, "_AssignButton")
         Assert.Contains("AssignPopupControl_CompareValidator3", staff.Html)
         Act(staff, "ForceCloseTicketPopupControl", "_ForceCloseTicketButton", "")
         Assert.Contains("ForceCloseTicketPopupControl_CommentsRequiredValidator", staff.Html)
         Act(staff, "ForceCloseTicketPopupControl", "_ForceCloseTicketButton", "   ")
         staff.Get(ticketPath)
-        Assert.Contains("Status: Active", Shown(staff))
+        Assert.Contains("Status: Active", staff.Text())
         Assert.Single(History(staff))
     End Sub
 

@@ -27,15 +27,13 @@ Public Class TicketCenterTests
         prefix = "tc" & Guid.NewGuid().ToString("N").Substring(0, 6)
         userName = prefix & "u"
         Dim maker As New Browser(site)
-        maker.Get("/Login.aspx")
-        maker.PostBack(New Dictionary(Of String, String) From {{"ctl03$UserName", userName}, {"DisplayName", "Name " & userName}, {"ctl03$Password", Password},
-            {"ConfirmPassword", Password}, {"Email", userName & "@example.com"}, {"Question", "q"}, {"Answer", "a"}}, "StepNextButtonButton")
+        maker.Register(userName, "Name " & userName, Password)
         maker.Get("/TicketCenter.aspx?View=assigned")
         Assert.Contains("No data was returned.", maker.Html)
         For i As Integer = 0 To 24
             maker.Get("/NewTicket.aspx")
             maker.PostBack(New Dictionary(Of String, String) From {{"TitleTextBox", prefix & "-" & ((7 * i) Mod 25).ToString("00")}, {"DetailsTextBox", "Details"},
-                {"TagsTextBox", prefix & If(i Mod 4 = 0, ", " & prefix & "x", "")}}, Nothing, Target(maker, "CreateTicketButton"))
+                {"TagsTextBox", prefix & If(i Mod 4 = 0, ", " & prefix & "x", "")}}, Nothing, maker.Field("CreateTicketButton"))
         Next
         Dim dataFile As String = IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../../005_ASP/src/App_Data/TicketDesk.sqlite"))
         Dim context As New TicketDataDataContext("Data Source=" & dataFile & ";Version=3")
@@ -49,18 +47,12 @@ Public Class TicketCenterTests
         tickets = made
     End Sub
 
-    ' The postback name of the control whose name ends with key: a field's name, or the target
-    ' of a link's __doPostBack.
-    Private Shared Function Target(ByVal page As Browser, ByVal key As String) As String
-        Return Regex.Match(page.Html, "(?:name=""|__doPostBack\(&#39;)([^""&]*\$" & key & ")[""&]").Groups(1).Value
-    End Function
-
     Private Function PagerLink(ByVal text As String) As String
         Return Regex.Match(browser.Html, "__doPostBack\(&#39;([^&]*)&#39;,&#39;&#39;\)"">" & text & "</a>").Groups(1).Value
     End Function
 
     Private Sub Pick(ByVal list As String, ByVal value As String)
-        browser.PostBack(New Dictionary(Of String, String) From {{list, value}}, Nothing, Target(browser, list))
+        browser.PostBack(New Dictionary(Of String, String) From {{list, value}}, Nothing, browser.Field(list))
     End Sub
 
     Private Sub Click(ByVal target As String)
@@ -101,14 +93,14 @@ Public Class TicketCenterTests
         browser.Get("/TicketCenter.aspx")
         Assert.Matches("UnassignedTicketsMenuLink"" href=""[^""]*"" style=""font-weight:bold;""", browser.Html)
         Pick("PageSizeDropDownList", "100")
-        Click(Target(browser, "TicketIdSortLink"))
-        Click(Target(browser, "TicketIdSortLink"))
+        Click(browser.Field("TicketIdSortLink"))
+        Click(browser.Field("TicketIdSortLink"))
         Assert.Equal(Titles(tickets.Where(Function(t) IsOpen(t) AndAlso t.AssignedTo Is Nothing).Reverse()), Shown())
 
         browser.Get("/TicketCenter.aspx?View=status")
         Pick("StatusDropDownList", "More Info")
-        Click(Target(browser, "TicketIdSortLink"))
-        Click(Target(browser, "TicketIdSortLink"))
+        Click(browser.Field("TicketIdSortLink"))
+        Click(browser.Field("TicketIdSortLink"))
         Assert.Equal(Titles(tickets.Where(Function(t) t.CurrentStatus = "More Info").Reverse()), Shown())
     End Sub
 
@@ -119,15 +111,15 @@ Public Class TicketCenterTests
         Pick("TagDropDownList", prefix)
         Assert.Equal(Titles(tickets.Take(20)), Shown())
 
-        Click(Target(browser, "TitleSortLink"))
+        Click(browser.Field("TitleSortLink"))
         Assert.Equal(Titles(tickets.OrderBy(Function(t) t.Title).Take(20)), Shown())
         Assert.Equal({"Title " & ChrW(&H25B2)}, Arrows())
-        Click(Target(browser, "TitleSortLink"))
+        Click(browser.Field("TitleSortLink"))
         Assert.Equal(Titles(tickets.OrderByDescending(Function(t) t.Title).Take(20)), Shown())
         Assert.Equal({"Title " & ChrW(&H25BC)}, Arrows())
-        Click(Target(browser, "TicketIdSortLink"))
+        Click(browser.Field("TicketIdSortLink"))
         Assert.Equal({"TicketId " & ChrW(&H25B2)}, Arrows())
-        Click(Target(browser, "TicketIdSortLink"))
+        Click(browser.Field("TicketIdSortLink"))
         Assert.Equal({"TicketId " & ChrW(&H25BC)}, Arrows())
 
         Click(PagerLink("2"))
@@ -146,7 +138,7 @@ Public Class TicketCenterTests
         again.LogIn(userName, Password)
         again.Get("/TicketCenter.aspx?View=tagsandcategories")
         Assert.Matches("<option selected=""selected"" value=""10"">", again.Html)
-        again.PostBack(New Dictionary(Of String, String) From {{"TagDropDownList", prefix}}, Nothing, Target(again, "TagDropDownList"))
+        again.PostBack(New Dictionary(Of String, String) From {{"TagDropDownList", prefix}}, Nothing, again.Field("TagDropDownList"))
         Assert.Equal(10, Regex.Matches(again.Html, ">" & prefix & "-\d\d</a>").Count)
     End Sub
 End Class

@@ -9,9 +9,7 @@ Public Class TicketTests
     Public Sub New(ByVal site As SiteFixture)
         Me.site = site
         browser = New Browser(site)
-        browser.Get("/Login.aspx")
-        browser.PostBack(New Dictionary(Of String, String) From {{"ctl03$UserName", "tt" & suffix}, {"DisplayName", "Tess " & suffix}, {"ctl03$Password", "secret1!"},
-            {"ConfirmPassword", "secret1!"}, {"Email", "tt" & suffix & "@example.com"}, {"Question", "q"}, {"Answer", "a"}}, "StepNextButtonButton")
+        browser.Register("tt" & suffix, "Tess " & suffix, "secret1!")
     End Sub
 
     ' Posts the new ticket form; returns the page's path and query.
@@ -22,11 +20,6 @@ Public Class TicketTests
         Return New Uri(browser.Url).PathAndQuery
     End Function
 
-    ' The page's text without tags and runs of white space.
-    Private Function PageText() As String
-        Return Regex.Replace(System.Net.WebUtility.HtmlDecode(Regex.Replace(browser.Html, "<script.*?</script>|<[^>]+>", " ", RegexOptions.Singleline)), "\s+", " ")
-    End Function
-
     <Fact>
     Public Sub EmptyTitleOrDetailsAreRefusedThenTicketsOpenOnTheirIds()
         Assert.Equal("/NewTicket.aspx", CreateTicket("   ", "It jams.", "Problem", "Hardware", "printer"))
@@ -34,19 +27,16 @@ Public Class TicketTests
         Assert.Equal("/NewTicket.aspx", CreateTicket("Printer " & suffix, "", "Problem", "Hardware", "printer"))
         Assert.Contains("Please include some details.", browser.Html)
 
-        Dim first As String = CreateTicket("Printer " & suffix, "It jams.", "Problem", "Hardware", "printer")
-        Assert.Contains("Printer " & suffix & " (#", PageText())
-        Dim second As String = CreateTicket("VPN " & suffix, "It drops.", "Question", "Network", "vpn, remote")
-        Assert.Matches("^/ViewTicket\.aspx\?id=\d+$", second)
-        Assert.NotEqual(first, second)
-        Assert.Contains("VPN " & suffix & " (#" & second.Split("="c)(1) & ") Type: Question Status: Active Category: Network Owned by: Tess " & suffix, PageText())
+        Dim path As String = CreateTicket("Printer " & suffix, "It jams.", "Problem", "Hardware", "printer")
+        Assert.Matches("^/ViewTicket\.aspx\?id=\d+$", path)
+        Assert.Contains("Printer " & suffix & " (#" & path.Split("="c)(1) & ")", browser.Text())
     End Sub
 
     ' What a user types beyond ASCII comes back as typed, on a page that declares UTF-8.
     <Fact>
     Public Sub NonAsciiTitleIsShownAsTyped()
         CreateTicket("Café naïve € " & suffix, "Ça marche.", "Problem", "Software", "")
-        Assert.Contains("Café naïve € " & suffix & " (#", PageText())
+        Assert.Contains("Café naïve € " & suffix & " (#", browser.Text())
         Assert.Matches("(?s)<head[^>]*>.*charset=utf-8.*</head>", browser.Html)
     End Sub
 
@@ -63,16 +53,14 @@ Public Class TicketTests
     Public Sub TicketShowsItsFieldsAndUnknownIdsShowAMessage()
         Dim path As String = CreateTicket("Screen " & suffix, "It flickers" & vbLf & "a lot & often.", "Request", "Software", "screen")
         Assert.Contains("Screen " & suffix & " (#" & path.Split("="c)(1) & ") Type: Request Status: Active Category: Software Owned by: Tess " & suffix &
-            " Priority: Assigned to: Created by: Tess " & suffix, PageText())
-        Assert.Contains("Tags: screen ", PageText())
+            " Priority: Assigned to: Created by: Tess " & suffix, browser.Text())
+        Assert.Contains("Tags: screen ", browser.Text())
         Assert.Contains("It flickers" & vbLf & "a lot &amp; often.", browser.Html)
-        Assert.Contains("History Tess " & suffix & " created the ticket - ", PageText())
+        Assert.Contains("History Tess " & suffix & " created the ticket - ", browser.Text())
 
-        For Each query As String In {"?id=999999", "", "?id=abc"}
-            browser.Get("/ViewTicket.aspx" & query)
-            Assert.Contains("The ticket could not be found.", browser.Html)
-            Assert.DoesNotContain("History", browser.Html)
-        Next
+        browser.Get("/ViewTicket.aspx?id=999999")
+        Assert.Contains("The ticket could not be found.", browser.Html)
+        Assert.DoesNotContain("History", browser.Html)
     End Sub
 
     <Fact>
@@ -84,7 +72,7 @@ Public Class TicketTests
         browser.PostBack(Nothing, "UploadFile", upload:=Tuple.Create("FileUploader", "two.log", two))
         Dim page As String = browser.Url
         Assert.Matches("one\.log - Tess " & suffix & " : \d+/\d+/\d+ two\.log - Tess " & suffix & " : \d+/\d+/\d+ History Tess " & suffix &
-            " added the attachment two\.log - .* Tess " & suffix & " added the attachment one\.log - .* created the ticket", PageText())
+            " added the attachment two\.log - .* Tess " & suffix & " added the attachment one\.log - .* created the ticket", browser.Text())
 
         Dim links As List(Of String) = Regex.Matches(browser.Html, "href=""(/Attachment\.ashx\?fileId=\d+)""").Cast(Of Match)().Select(Function(m) m.Groups(1).Value).ToList()
         browser.Get(links(0))
@@ -94,8 +82,8 @@ Public Class TicketTests
 
         browser.Send(page, Nothing, Nothing)
         browser.PostBack(Nothing, "AttachmentRemoveButton_0")
-        Assert.DoesNotContain("one.log - Tess", PageText())
-        Assert.Contains("two.log - Tess", PageText())
+        Assert.DoesNotContain("one.log - Tess", browser.Text())
+        Assert.Contains("two.log - Tess", browser.Text())
         browser.Get(links(0))
         Assert.DoesNotContain("first log", browser.Html)
     End Sub

@@ -219,7 +219,7 @@ this.InitializeCulture();
             // The shared dependency list is registered on each request so that the cached page is
             // tied to both source files.
             this.AddWrappedFileDependencies(areas_admin_views_adminhome_index_aspx.@__fileDependencies);
-            // Mono's System.Web has no Control.ValidateRequestMode (the page failed with MissingMethodException):
+            // Mono's System.Web has no Control.ValidateRequestMode:
             // this.ValidateRequestMode = System.Web.UI.ValidateRequestMode.Disabled;
         }
         

@@ -1,6 +1,4 @@
 Imports System.Globalization
-Imports System.Web.UI
-Imports System.Web.UI.WebControls
 
 Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
@@ -432,14 +430,14 @@ Namespace ASP
         End Function
 
         <DebuggerNonUserCode()>
-        Private Sub __BuildControlTree(__ctrl As controls_displayticket_ascx)
+        Private Sub __BuildControlTree(ByVal __ctrl As controls_displayticket_ascx)
             Dim parser As IParserAccessor = __ctrl
             parser.AddParsedSubObject(__BuildControlMessageLabel())
             parser.AddParsedSubObject(__BuildControlTicketPanel())
             __ctrl.SetRenderMethodDelegate(New RenderMethod(AddressOf __Render__control1))
         End Sub
 
-        Private Sub __Render__control1(__w As HtmlTextWriter, parameterContainer As Control)
+        Private Sub __Render__control1(ByVal __w As HtmlTextWriter, ByVal parameterContainer As Control)
             parameterContainer.Controls(0).RenderControl(__w)
             __w.Write(vbCrLf)
             parameterContainer.Controls(1).RenderControl(__w)

@@ -1,6 +1,3 @@
-Imports System.Web.UI
-Imports System.Web.UI.WebControls
-
 Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class ticketcenter_aspx
@@ -128,7 +125,7 @@ Namespace ASP
         End Sub
 
         <DebuggerNonUserCode()>
-        Private Sub __BuildControlTree(__ctrl As ticketcenter_aspx)
+        Private Sub __BuildControlTree(ByVal __ctrl As ticketcenter_aspx)
             __ctrl.Theme = "TicketDeskTheme"
             __ctrl.Title = "Ticket Center"
             __ctrl.MasterPageFile = "~/TicketCenter.Master"

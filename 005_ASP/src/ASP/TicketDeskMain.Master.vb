@@ -1,6 +1,3 @@
-Imports System.Web.UI
-Imports System.Web.UI.WebControls
-
 Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class ticketdeskmain_master
@@ -35,7 +32,7 @@ Namespace ASP
             Get
                 Return __Template_MainContentPlaceHolder
             End Get
-            Set(value As ITemplate)
+            Set(ByVal value As ITemplate)
                 __Template_MainContentPlaceHolder = value
             End Set
         End Property
@@ -108,7 +105,7 @@ Namespace ASP
         End Function
 
         <DebuggerNonUserCode()>
-        Private Sub __BuildControlTree(__ctrl As ticketdeskmain_master)
+        Private Sub __BuildControlTree(ByVal __ctrl As ticketdeskmain_master)
             Dim parser As IParserAccessor = __ctrl
             parser.AddParsedSubObject(New LiteralControl("<!DOCTYPE html PUBLIC ""-//W3C//DTD XHTML 1.0 Transitional//EN"" ""http://www.w3.org/TR/xhtml1/DTD/xhtml1-transitional.dtd"">" & vbCrLf & "<html xmlns=""http://www.w3.org/1999/xhtml"">" & vbCrLf))
             parser.AddParsedSubObject(__BuildControlHead1())

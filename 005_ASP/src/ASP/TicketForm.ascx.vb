@@ -1,6 +1,3 @@
-Imports System.Web.UI
-Imports System.Web.UI.WebControls
-
 Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class controls_ticketform_ascx
@@ -126,7 +123,7 @@ Namespace ASP
         End Function
 
         <DebuggerNonUserCode()>
-        Private Sub __BuildControlTree(__ctrl As controls_ticketform_ascx)
+        Private Sub __BuildControlTree(ByVal __ctrl As controls_ticketform_ascx)
             Dim parser As IParserAccessor = __ctrl
             parser.AddParsedSubObject(__BuildControlScriptManager1())
             parser.AddParsedSubObject(__BuildControlTitleRequiredValidator())
@@ -139,7 +136,7 @@ Namespace ASP
             __ctrl.SetRenderMethodDelegate(New RenderMethod(AddressOf __Render__control1))
         End Sub
 
-        Private Sub __Render__control1(__w As HtmlTextWriter, parameterContainer As Control)
+        Private Sub __Render__control1(ByVal __w As HtmlTextWriter, ByVal parameterContainer As Control)
             parameterContainer.Controls(0).RenderControl(__w)
             __w.Write(vbCrLf & "<table style=""width:100%;"">" & vbCrLf & "    <tr>" & vbCrLf & "        <td style=""white-space:nowrap;"">Title:")
             parameterContainer.Controls(1).RenderControl(__w)

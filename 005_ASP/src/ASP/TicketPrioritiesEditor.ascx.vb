@@ -1,6 +1,3 @@
-Imports System.Web.UI
-Imports System.Web.UI.WebControls
-
 Namespace ASP
 
     <System.Runtime.CompilerServices.CompilerGlobalScope()> _

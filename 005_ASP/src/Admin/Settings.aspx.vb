@@ -1,13 +1,13 @@
 Namespace TicketDesk.Admin
     Public Class Settings
-        Inherits System.Web.UI.Page
+        Inherits Page
 
-        Protected WithEvents ScriptManager1 As System.Web.UI.ScriptManager
-        Protected WithEvents TicketPrioritiesEditor1 As TicketDesk.Admin.Controls.TicketPrioritiesEditor
+        Protected WithEvents ScriptManager1 As ScriptManager
+        Protected WithEvents TicketPrioritiesEditor1 As Controls.TicketPrioritiesEditor
         Protected WithEvents AccordionPane1 As AjaxControlToolkit.AccordionPane
-        Protected WithEvents TicketCategoriesEditor1 As TicketDesk.Admin.Controls.TicketCategoriesEditor
+        Protected WithEvents TicketCategoriesEditor1 As Controls.TicketCategoriesEditor
         Protected WithEvents AccordionPane2 As AjaxControlToolkit.AccordionPane
-        Protected WithEvents TicketTypesEditor1 As TicketDesk.Admin.Controls.TicketTypesEditor
+        Protected WithEvents TicketTypesEditor1 As Controls.TicketTypesEditor
         Protected WithEvents AccordionPane3 As AjaxControlToolkit.AccordionPane
         Protected WithEvents SettingsAccordion As AjaxControlToolkit.Accordion
     End Class

@@ -1,6 +1,6 @@
 Namespace TicketDesk.Controls
     Public Class AssignPopup
-        Inherits System.Web.UI.UserControl
+        Inherits UserControl
 
         Protected WithEvents ScriptManagerProxy1 As ScriptManagerProxy
         Protected WithEvents ShowAssignButton As Button

@@ -1,6 +1,6 @@
 Namespace TicketDesk.Controls
     Public Class Attachments
-        Inherits System.Web.UI.UserControl
+        Inherits UserControl
 
         Protected WithEvents AttachmentsRepeater As Repeater
         Protected WithEvents TicketAttachmentsDataSource As LinqDataSource
@@ -17,7 +17,7 @@ Namespace TicketDesk.Controls
 
         Protected Sub AttachmentsRepeater_ItemCommand(ByVal sender As Object, ByVal e As RepeaterCommandEventArgs)
             If e.CommandName = "delete" Then
-                Using context As New TicketDesk.Engine.Linq.TicketDataDataContext()
+                Using context As New Engine.Linq.TicketDataDataContext()
                     context.DeleteAttachment(CInt(e.CommandArgument))
                 End Using
             End If
@@ -25,8 +25,8 @@ Namespace TicketDesk.Controls
 
         Protected Sub UploadFile_Click(ByVal sender As Object, ByVal e As EventArgs)
             If Not FileUploader.HasFile Then Return
-            Using context As New TicketDesk.Engine.Linq.TicketDataDataContext()
-                TicketDesk.Engine.TicketRules.ForCurrentUser(context).AddAttachment(New TicketDesk.Engine.Linq.TicketAttachment With {
+            Using context As New Engine.Linq.TicketDataDataContext()
+                Engine.TicketRules.ForCurrentUser(context).AddAttachment(New Engine.Linq.TicketAttachment With {
                     .TicketId = TicketId, .FileName = FileUploader.FileName, .FileSize = FileUploader.PostedFile.ContentLength,
                     .FileType = FileUploader.PostedFile.ContentType, .FileContents = FileUploader.FileBytes})
             End Using
@@ -41,7 +41,7 @@ Namespace TicketDesk.Controls
 
         Protected Overrides Sub OnPreRender(ByVal e As EventArgs)
             MyBase.OnPreRender(e)
-            Using context As New TicketDesk.Engine.Linq.TicketDataDataContext()
+            Using context As New Engine.Linq.TicketDataDataContext()
                 AttachmentsRepeater.DataSource = context.TicketAttachments.Where(Function(a) a.TicketId = TicketId).ToList()
                 AttachmentsRepeater.DataBind()
             End Using

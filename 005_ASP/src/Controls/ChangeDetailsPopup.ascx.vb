@@ -1,12 +1,12 @@
 Namespace TicketDesk.Controls
     Public Class ChangeDetailsPopup
-        Inherits System.Web.UI.UserControl
+        Inherits UserControl
 
         Protected WithEvents ScriptManagerProxy1 As ScriptManagerProxy
         Protected WithEvents ShowChangeDetailsButton As ImageButton
         Protected WithEvents ChangeDetailsModalPopupExtender As AjaxControlToolkit.ModalPopupExtender
         Protected WithEvents ChangeDetailsPanelHandle As Panel
-        Protected WithEvents EditDetailsControl As TicketDesk.Controls.EditDetails
+        Protected WithEvents EditDetailsControl As EditDetails
         Protected WithEvents CommentsTextBox As TextBox
         Protected WithEvents ChangeDetailsButton As Button
         Protected WithEvents CancelChangeDetailsButton As Button

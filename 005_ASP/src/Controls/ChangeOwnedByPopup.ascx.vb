@@ -1,6 +1,6 @@
 Namespace TicketDesk.Controls
     Public Class ChangeOwnedByPopup
-        Inherits System.Web.UI.UserControl
+        Inherits UserControl
 
         Protected WithEvents ScriptManagerProxy1 As ScriptManagerProxy
         Protected WithEvents ShowChangeOwnedByButton As ImageButton

@@ -1,12 +1,12 @@
 Namespace TicketDesk.Controls
     Public Class ChangeTagsPopup
-        Inherits System.Web.UI.UserControl
+        Inherits UserControl
 
         Protected WithEvents ScriptManagerProxy1 As ScriptManagerProxy
         Protected WithEvents ShowChangeTagsButton As ImageButton
         Protected WithEvents ChangeTagsModalPopupExtender As AjaxControlToolkit.ModalPopupExtender
         Protected WithEvents ChangeTagsPanelHandle As Panel
-        Protected WithEvents TagPickerControl As TicketDesk.Controls.TagPicker
+        Protected WithEvents TagPickerControl As TagPicker
         Protected WithEvents CommentsTextBox As TextBox
         Protected WithEvents ChangeTagsButton As Button
         Protected WithEvents CancelChangeTagsButton As Button

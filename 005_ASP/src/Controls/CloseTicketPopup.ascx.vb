@@ -1,15 +1,15 @@
 Namespace TicketDesk.Controls
     Public Class CloseTicketPopup
-        Inherits System.Web.UI.UserControl
+        Inherits UserControl
 
-        Protected WithEvents ScriptManagerProxy1 As System.Web.UI.ScriptManagerProxy
-        Protected WithEvents ShowCloseTicketButton As System.Web.UI.WebControls.Button
+        Protected WithEvents ScriptManagerProxy1 As ScriptManagerProxy
+        Protected WithEvents ShowCloseTicketButton As Button
         Protected WithEvents CloseTicketModalPopupExtender As AjaxControlToolkit.ModalPopupExtender
-        Protected WithEvents CloseTicketPanelHandle As System.Web.UI.WebControls.Panel
-        Protected WithEvents CommentsTextBox As System.Web.UI.WebControls.TextBox
-        Protected WithEvents CloseTicketButton As System.Web.UI.WebControls.Button
-        Protected WithEvents CancelCloseTicketButton As System.Web.UI.WebControls.Button
-        Protected WithEvents CloseTicketPanel As System.Web.UI.WebControls.Panel
+        Protected WithEvents CloseTicketPanelHandle As Panel
+        Protected WithEvents CommentsTextBox As TextBox
+        Protected WithEvents CloseTicketButton As Button
+        Protected WithEvents CancelCloseTicketButton As Button
+        Protected WithEvents CloseTicketPanel As Panel
 
         Public Property TicketId As Integer
 

@@ -1,6 +1,6 @@
 Namespace TicketDesk.Controls
     Public Class DisplayTicket
-        Inherits System.Web.UI.UserControl
+        Inherits UserControl
 
         Protected WithEvents MessageLabel As Label
         Protected WithEvents TicketPanel As Panel
@@ -18,21 +18,21 @@ Namespace TicketDesk.Controls
         Protected WithEvents LastUpdateDateLiteral As Literal
         Protected WithEvents TagsLiteral As Literal
         Protected WithEvents DetailsLiteral As Literal
-        Protected WithEvents AssignPopupControl As TicketDesk.Controls.AssignPopup
-        Protected WithEvents ChangeOwnedByPopupControl As TicketDesk.Controls.ChangeOwnedByPopup
-        Protected WithEvents ResolvePopupControl As TicketDesk.Controls.ResolvePopup
-        Protected WithEvents RequestMoreInfoPopupControl As TicketDesk.Controls.RequestMoreInfoPopup
-        Protected WithEvents CloseTicketPopupControl As TicketDesk.Controls.CloseTicketPopup
-        Protected WithEvents ForceCloseTicketPopupControl As TicketDesk.Controls.ForceCloseTicketPopup
-        Protected WithEvents ReOpenPopupControl As TicketDesk.Controls.ReOpenPopup
-        Protected WithEvents ChangeTagsPopupControl As TicketDesk.Controls.ChangeTagsPopup
-        Protected WithEvents ChangeDetailsPopupControl As TicketDesk.Controls.ChangeDetailsPopup
-        Protected WithEvents AttachmentsControl As TicketDesk.Controls.Attachments
+        Protected WithEvents AssignPopupControl As AssignPopup
+        Protected WithEvents ChangeOwnedByPopupControl As ChangeOwnedByPopup
+        Protected WithEvents ResolvePopupControl As ResolvePopup
+        Protected WithEvents RequestMoreInfoPopupControl As RequestMoreInfoPopup
+        Protected WithEvents CloseTicketPopupControl As CloseTicketPopup
+        Protected WithEvents ForceCloseTicketPopupControl As ForceCloseTicketPopup
+        Protected WithEvents ReOpenPopupControl As ReOpenPopup
+        Protected WithEvents ChangeTagsPopupControl As ChangeTagsPopup
+        Protected WithEvents ChangeDetailsPopupControl As ChangeDetailsPopup
+        Protected WithEvents AttachmentsControl As Attachments
         Protected WithEvents HistoryRepeater As Repeater
 
         Public Property EnableEditControls As Boolean
 
-        Private ticket As TicketDesk.Engine.Linq.Ticket
+        Private ticket As Engine.Linq.Ticket
 
         ' Finds the ticket ?id=N and hands its id to the popups and the attachments before they
         ' load; each popup shows only when the user may use it.
@@ -40,14 +40,14 @@ Namespace TicketDesk.Controls
             MyBase.OnInit(e)
             Dim ticketId As Integer
             Integer.TryParse(Request.QueryString("id"), ticketId)
-            Using context As New TicketDesk.Engine.Linq.TicketDataDataContext()
+            Using context As New Engine.Linq.TicketDataDataContext()
                 ticket = context.Tickets.FirstOrDefault(Function(t) t.TicketId = ticketId)
                 If ticket Is Nothing Then
                     MessageLabel.Text = "The ticket could not be found."
                     TicketPanel.Visible = False
                     Return
                 End If
-                Dim rules As TicketDesk.Engine.TicketRules = TicketDesk.Engine.TicketRules.ForCurrentUser(context)
+                Dim rules As Engine.TicketRules = Engine.TicketRules.ForCurrentUser(context)
                 AssignPopupControl.Visible = EnableEditControls AndAlso rules.CanAssign(ticket)
                 ChangeOwnedByPopupControl.Visible = EnableEditControls AndAlso rules.CanChangeOwner(ticket)
                 ResolvePopupControl.Visible = EnableEditControls AndAlso rules.CanResolve(ticket)
@@ -79,16 +79,16 @@ Namespace TicketDesk.Controls
             TypeLiteral.Text = ticket.Type
             StatusLiteral.Text = ticket.CurrentStatus
             CategoryLiteral.Text = ticket.Category
-            OwnerLiteral.Text = TicketDesk.Engine.SecurityManager.GetUserDisplayName(ticket.Owner)
+            OwnerLiteral.Text = Engine.SecurityManager.GetUserDisplayName(ticket.Owner)
             PriorityLiteral.Text = ticket.Priority
-            AssignedToLiteral.Text = TicketDesk.Engine.SecurityManager.GetUserDisplayName(ticket.AssignedTo)
-            CreatedByLiteral.Text = TicketDesk.Engine.SecurityManager.GetUserDisplayName(ticket.CreatedBy)
+            AssignedToLiteral.Text = Engine.SecurityManager.GetUserDisplayName(ticket.AssignedTo)
+            CreatedByLiteral.Text = Engine.SecurityManager.GetUserDisplayName(ticket.CreatedBy)
             CreatedDateLiteral.Text = ticket.CreatedDate.ToString()
-            LastUpdateByLiteral.Text = TicketDesk.Engine.SecurityManager.GetUserDisplayName(ticket.LastUpdateBy)
+            LastUpdateByLiteral.Text = Engine.SecurityManager.GetUserDisplayName(ticket.LastUpdateBy)
             LastUpdateDateLiteral.Text = ticket.LastUpdateDate.ToString()
             TagsLiteral.Text = ticket.TagList
             DetailsLiteral.Text = ticket.Details
-            Using context As New TicketDesk.Engine.Linq.TicketDataDataContext()
+            Using context As New Engine.Linq.TicketDataDataContext()
                 HistoryRepeater.DataSource = context.TicketComments.Where(Function(c) c.TicketId = ticket.TicketId) _
                     .OrderByDescending(Function(c) c.CommentedDate).ThenByDescending(Function(c) c.CommentId).ToList()
                 HistoryRepeater.DataBind()

@@ -1,6 +1,6 @@
 Namespace TicketDesk.Controls
     Public Class EditDetails
-        Inherits System.Web.UI.UserControl
+        Inherits UserControl
 
         Protected WithEvents DetailsTextBox As TextBox
 

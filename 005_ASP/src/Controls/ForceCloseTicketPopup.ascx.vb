@@ -1,16 +1,16 @@
 Namespace TicketDesk.Controls
     Public Class ForceCloseTicketPopup
-        Inherits System.Web.UI.UserControl
+        Inherits UserControl
 
-        Protected WithEvents ScriptManagerProxy1 As System.Web.UI.ScriptManagerProxy
-        Protected WithEvents ShowForceCloseTicketButton As System.Web.UI.WebControls.Button
+        Protected WithEvents ScriptManagerProxy1 As ScriptManagerProxy
+        Protected WithEvents ShowForceCloseTicketButton As Button
         Protected WithEvents ForceCloseTicketModalPopupExtender As AjaxControlToolkit.ModalPopupExtender
-        Protected WithEvents ForceCloseTicketPanelHandle As System.Web.UI.WebControls.Panel
-        Protected WithEvents CommentsRequiredValidator As System.Web.UI.WebControls.RequiredFieldValidator
-        Protected WithEvents CommentsTextBox As System.Web.UI.WebControls.TextBox
-        Protected WithEvents ForceCloseTicketButton As System.Web.UI.WebControls.Button
-        Protected WithEvents CancelForceCloseTicketButton As System.Web.UI.WebControls.Button
-        Protected WithEvents ForceCloseTicketPanel As System.Web.UI.WebControls.Panel
+        Protected WithEvents ForceCloseTicketPanelHandle As Panel
+        Protected WithEvents CommentsRequiredValidator As RequiredFieldValidator
+        Protected WithEvents CommentsTextBox As TextBox
+        Protected WithEvents ForceCloseTicketButton As Button
+        Protected WithEvents CancelForceCloseTicketButton As Button
+        Protected WithEvents ForceCloseTicketPanel As Panel
 
         Public Property TicketId As Integer
 

@@ -1,6 +1,6 @@
 Namespace TicketDesk.Controls
     Public Class ReOpenPopup
-        Inherits System.Web.UI.UserControl
+        Inherits UserControl
 
         Protected WithEvents ScriptManagerProxy1 As ScriptManagerProxy
         Protected WithEvents ShowReOpenButton As Button

@@ -1,16 +1,16 @@
 Namespace TicketDesk.Controls
     Public Class RequestMoreInfoPopup
-        Inherits System.Web.UI.UserControl
+        Inherits UserControl
 
-        Protected WithEvents ScriptManagerProxy1 As System.Web.UI.ScriptManagerProxy
-        Protected WithEvents ShowMoreInfoButton As System.Web.UI.WebControls.Button
+        Protected WithEvents ScriptManagerProxy1 As ScriptManagerProxy
+        Protected WithEvents ShowMoreInfoButton As Button
         Protected WithEvents MoreInfoModalPopupExtender As AjaxControlToolkit.ModalPopupExtender
-        Protected WithEvents MoreInfoPanelHandle As System.Web.UI.WebControls.Panel
-        Protected WithEvents CommentsRequiredValidator As System.Web.UI.WebControls.RequiredFieldValidator
-        Protected WithEvents CommentsTextBox As System.Web.UI.WebControls.TextBox
-        Protected WithEvents MoreInfoButton As System.Web.UI.WebControls.Button
-        Protected WithEvents CancelMoreInfoButton As System.Web.UI.WebControls.Button
-        Protected WithEvents MoreInfoPanel As System.Web.UI.WebControls.Panel
+        Protected WithEvents MoreInfoPanelHandle As Panel
+        Protected WithEvents CommentsRequiredValidator As RequiredFieldValidator
+        Protected WithEvents CommentsTextBox As TextBox
+        Protected WithEvents MoreInfoButton As Button
+        Protected WithEvents CancelMoreInfoButton As Button
+        Protected WithEvents MoreInfoPanel As Panel
 
         Public Property TicketId As Integer
 

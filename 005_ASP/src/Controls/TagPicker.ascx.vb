@@ -1,10 +1,10 @@
 Namespace TicketDesk.Controls
     Public Class TagPicker
-        Inherits System.Web.UI.UserControl
+        Inherits UserControl
 
-        Protected WithEvents ScriptManagerProxy1 As System.Web.UI.ScriptManagerProxy
-        Protected WithEvents TagsTextBox As System.Web.UI.WebControls.TextBox
-        Protected WithEvents TagsPanel As System.Web.UI.UpdatePanel
+        Protected WithEvents ScriptManagerProxy1 As ScriptManagerProxy
+        Protected WithEvents TagsTextBox As TextBox
+        Protected WithEvents TagsPanel As UpdatePanel
         Protected WithEvents autoComplete1 As AjaxControlToolkit.AutoCompleteExtender
 
         ' The tags, separated by commas.

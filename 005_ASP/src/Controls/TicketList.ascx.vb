@@ -1,6 +1,6 @@
 Namespace TicketDesk.Controls
     Public Class TicketList
-        Inherits System.Web.UI.UserControl
+        Inherits UserControl
 
         Protected WithEvents PageSizeDropDownList As DropDownList
         Protected WithEvents TicketListView As ListView

@@ -36,12 +36,6 @@ Namespace TicketDesk.Engine
             End Get
         End Property
 
-        Public Shared ReadOnly Property IsTicketSubmitter() As Boolean
-            Get
-                Return Roles.IsUserInRole(TicketSubmittersRoleName)
-            End Get
-        End Property
-
         Public Shared ReadOnly Property IsHelpDeskStaff() As Boolean
             Get
                 Return Roles.IsUserInRole(HelpDeskStaffRoleName)

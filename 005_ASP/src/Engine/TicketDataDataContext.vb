@@ -120,9 +120,6 @@ Namespace TicketDesk.Engine.Linq
 
         ' Replaces the list "Priorities", "Categories" or "TicketTypes" by the names, in their order.
         Public Sub SaveSettingList(ByVal listName As String, ByVal names As IList(Of String))
-            If Array.IndexOf(New String() {"Priorities", "Categories", "TicketTypes"}, listName) < 0 Then
-                Throw New ArgumentException("Unknown setting list: " & listName, "listName")
-            End If
             Save(Sub(connection)
                      Run(connection, "DELETE FROM " & listName)
                      For i As Integer = 0 To names.Count - 1

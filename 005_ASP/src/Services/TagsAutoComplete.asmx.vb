@@ -6,7 +6,7 @@ Namespace TicketDesk.Services
 
         <System.Web.Services.WebMethod()>
         Public Function GetTagCompletionList(ByVal prefixText As String, ByVal count As Integer) As String()
-            Using context As New TicketDesk.Engine.Linq.TicketDataDataContext()
+            Using context As New Engine.Linq.TicketDataDataContext()
                 Return context.TicketTags.Select(Function(t) t.TagName).Where(Function(n) n.StartsWith(prefixText, StringComparison.OrdinalIgnoreCase)) _
                     .Distinct(StringComparer.OrdinalIgnoreCase).OrderBy(Function(n) n).Take(count).ToArray()
             End Using

@@ -3,7 +3,7 @@ Namespace TicketDesk.Admin.Controls
     ' PreRender, so it shows each change); a name is added, renamed or moved and the list saved. An
     ' empty or repeated name is refused with a message.
     Public MustInherit Class SettingListEditor
-        Inherits System.Web.UI.UserControl
+        Inherits UserControl
 
         Private ReadOnly listName As String
 
@@ -59,8 +59,8 @@ Namespace TicketDesk.Admin.Controls
         End Function
 
         Private Function ReadNames() As List(Of String)
-            Using context As New TicketDesk.Engine.Linq.TicketDataDataContext()
-                Dim items As IQueryable(Of TicketDesk.Engine.Linq.SettingListItem)
+            Using context As New Engine.Linq.TicketDataDataContext()
+                Dim items As IQueryable(Of Engine.Linq.SettingListItem)
                 Select Case listName
                     Case "Priorities"
                         items = context.Priorities
@@ -74,7 +74,7 @@ Namespace TicketDesk.Admin.Controls
         End Function
 
         Private Sub Save(ByVal names As List(Of String))
-            Using context As New TicketDesk.Engine.Linq.TicketDataDataContext()
+            Using context As New Engine.Linq.TicketDataDataContext()
                 context.SaveSettingList(listName, names)
             End Using
             MessageLabel.Text = ""
