@@ -17,6 +17,10 @@ Namespace TicketDesk
         ' generated class replaces this handler with its own, so it runs once there too.
         Protected Sub DeleteUserButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles DeleteUserButton.Click
             If Membership.DeleteUser(UserListBox.SelectedValue, True) Then
+                ' Mono's membership provider leaves the deleted user's roles behind.
+                For Each role As String In Roles.GetRolesForUser(UserListBox.SelectedValue)
+                    Roles.RemoveUserFromRole(UserListBox.SelectedValue, role)
+                Next
                 ShowUsers()
             Else
                 MessageLabel.Text = "The user could not be deleted."

@@ -130,6 +130,8 @@ Public Class AccountTests
             Assert.DoesNotContain("could not be deleted", admin.Html)
             Assert.DoesNotContain(">" & user & "<", admin.Html)
         Next
+        ' The deleted staff member's roles went with the account: the name can register again.
+        Assert.EndsWith("/TicketCenter.aspx", Register(staff, "secret1").Url)
     End Sub
 
     <Fact>

@@ -67,7 +67,8 @@ Public Class TicketTests
     Public Sub FilesAreUploadedListedDownloadedAndDeleted()
         CreateTicket("Files " & suffix, "See the logs.", "Problem", "Software", "")
         Dim one As Byte() = Encoding.UTF8.GetBytes("first log" & vbCrLf & "é" & suffix)
-        Dim two As Byte() = Encoding.UTF8.GetBytes("second log " & suffix)
+        ' Above ASP.NET's default 4 MB request limit, within the 20 MB the site takes.
+        Dim two As Byte() = Encoding.UTF8.GetBytes("second log " & suffix & New String("."c, 5000000))
         browser.PostBack(Nothing, "UploadFile", upload:=Tuple.Create("FileUploader", "one.log", one))
         browser.PostBack(Nothing, "UploadFile", upload:=Tuple.Create("FileUploader", "two.log", two))
         Dim page As String = browser.Url
