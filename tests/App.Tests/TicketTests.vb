@@ -69,11 +69,11 @@ Public Class TicketTests
         Dim one As Byte() = Encoding.UTF8.GetBytes("first log" & vbCrLf & "é" & suffix)
         ' Above ASP.NET's default 4 MB request limit, within the 20 MB the site takes.
         Dim two As Byte() = Encoding.UTF8.GetBytes("second log " & suffix & New String("."c, 5000000))
-        browser.PostBack(Nothing, "UploadFile", upload:=Tuple.Create("FileUploader", "one.log", one))
+        browser.PostBack(Nothing, "UploadFile", upload:=Tuple.Create("FileUploader", "one <draft>.log", one))
         browser.PostBack(Nothing, "UploadFile", upload:=Tuple.Create("FileUploader", "two.log", two))
         Dim page As String = browser.Url
-        Assert.Matches("one\.log - Tess " & suffix & " : \d+/\d+/\d+ two\.log - Tess " & suffix & " : \d+/\d+/\d+ History Tess " & suffix &
-            " added the attachment two\.log - .* Tess " & suffix & " added the attachment one\.log - .* created the ticket", browser.Text())
+        Assert.Matches("one <draft>\.log - Tess " & suffix & " : \d+/\d+/\d+ two\.log - Tess " & suffix & " : \d+/\d+/\d+ History Tess " & suffix &
+            " added the attachment two\.log - .* Tess " & suffix & " added the attachment one <draft>\.log - .* created the ticket", browser.Text())
 
         Dim links As List(Of String) = Regex.Matches(browser.Html, "href=""(/Attachment\.ashx\?fileId=\d+)""").Cast(Of Match)().Select(Function(m) m.Groups(1).Value).ToList()
         browser.Get(links(0))
@@ -83,7 +83,7 @@ Public Class TicketTests
 
         browser.Send(page, Nothing, Nothing)
         browser.PostBack(Nothing, "AttachmentRemoveButton_0")
-        Assert.DoesNotContain("one.log - Tess", browser.Text())
+        Assert.DoesNotContain("one <draft>.log - Tess", browser.Text())
         Assert.Contains("two.log - Tess", browser.Text())
         browser.Get(links(0))
         Assert.DoesNotContain("first log", browser.Html)

@@ -47,7 +47,7 @@ Namespace ASP
 			Dim container As RepeaterItem = DirectCast(link.BindingContainer, RepeaterItem)
 			' Eval works only while this repeater item is data binding. It reads the projected
 			' row, so FileName and FileId must stay in the data source's Select list.
-			link.Text = Convert.ToString(MyBase.Eval("FileName"), CultureInfo.CurrentCulture)
+			link.Text = HttpUtility.HtmlEncode(Convert.ToString(MyBase.Eval("FileName"), CultureInfo.CurrentCulture))
 			' DirectCast needs FileId boxed as an Integer. Any other numeric type throws
 			' InvalidCastException.
 			link.NavigateUrl = Convert.ToString(MyBase.GetAttachmentLinkUrl(DirectCast(MyBase.Eval("FileId"), Integer)), CultureInfo.CurrentCulture)
