@@ -190,7 +190,7 @@ __w.Write("\">View Error Logs</a>\r\n                            </div>\r\n     
             System.Web.UI.IParserAccessor @__parser = ((System.Web.UI.IParserAccessor)(@__ctrl));
 
 #line 1 "..\..\Areas\Admin\Views\AdminHome\Index.aspx"
-((System.Web.UI.Page)__ctrl).MasterPageFile = "~/Views/Shared/Site.Master";
+__ctrl.MasterPageFile = "~/Views/Shared/Site.Master";
 
 #line default
 #line hidden

@@ -44,7 +44,6 @@ Namespace ASP
 
 		Public Sub __DataBinding__control3(ByVal sender As Object, ByVal e As EventArgs)
 			Dim link As HyperLink = DirectCast(sender, HyperLink)
-			Dim container As RepeaterItem = DirectCast(link.BindingContainer, RepeaterItem)
 			' Eval works only while this repeater item is data binding. It reads the projected
 			' row, so FileName and FileId must stay in the data source's Select list.
 			link.Text = HttpUtility.HtmlEncode(Convert.ToString(MyBase.Eval("FileName"), CultureInfo.CurrentCulture))
@@ -65,7 +64,6 @@ Namespace ASP
 
 		Public Sub __DataBinding__control4(ByVal sender As Object, ByVal e As EventArgs)
 			Dim uploaderLabel As Label = DirectCast(sender, Label)
-			Dim container As RepeaterItem = DirectCast(uploaderLabel.BindingContainer, RepeaterItem)
 			' UploadedBy must arrive as a String or Nothing. The label shows what
 			' GetUserDisplayName returns, not the raw stored value.
 			uploaderLabel.Text = Convert.ToString(TicketDesk.Engine.SecurityManager.GetUserDisplayName(DirectCast(MyBase.Eval("UploadedBy"), String)), CultureInfo.CurrentCulture)
@@ -83,7 +81,6 @@ Namespace ASP
 
 		Public Sub __DataBinding__control5(ByVal sender As Object, ByVal e As EventArgs)
 			Dim dateLabel As Label = DirectCast(sender, Label)
-			Dim container As RepeaterItem = DirectCast(dateLabel.BindingContainer, RepeaterItem)
 			' Uses the short date pattern of the current culture, so the text varies with each
 			' user's culture and the time of day is dropped.
 			dateLabel.Text = Convert.ToString(DirectCast(MyBase.Eval("UploadedDate"), DateTime).ToString("d"), CultureInfo.CurrentCulture)
@@ -108,7 +105,6 @@ Namespace ASP
 
 		Public Sub __DataBinding__control6(ByVal sender As Object, ByVal e As EventArgs)
 			Dim removeButton As ImageButton = DirectCast(sender, ImageButton)
-			Dim container As RepeaterItem = DirectCast(removeButton.BindingContainer, RepeaterItem)
 			' The id travels as text in CommandArgument, so the command handler has to parse it
 			' back to an integer.
 			removeButton.CommandArgument = Convert.ToString(MyBase.Eval("FileId"), CultureInfo.CurrentCulture)

@@ -280,7 +280,6 @@ Namespace ASP
 
         Public Sub __DataBinding__control3(ByVal sender As Object, ByVal e As EventArgs)
             Dim literal As Literal = DirectCast(sender, Literal)
-            Dim container As RepeaterItem = DirectCast(literal.BindingContainer, RepeaterItem)
             literal.Text = Convert.ToString(TicketDesk.Engine.SecurityManager.GetUserDisplayName(DirectCast(MyBase.Eval("CommentedBy"), String)), CultureInfo.CurrentCulture)
         End Sub
 
@@ -296,7 +295,6 @@ Namespace ASP
 
         Public Sub __DataBinding__control4(ByVal sender As Object, ByVal e As EventArgs)
             Dim literal As Literal = DirectCast(sender, Literal)
-            Dim container As RepeaterItem = DirectCast(literal.BindingContainer, RepeaterItem)
             literal.Text = Convert.ToString(MyBase.Eval("CommentEvent"), CultureInfo.CurrentCulture)
         End Sub
 
@@ -312,7 +310,6 @@ Namespace ASP
 
         Public Sub __DataBinding__control5(ByVal sender As Object, ByVal e As EventArgs)
             Dim literal As Literal = DirectCast(sender, Literal)
-            Dim container As RepeaterItem = DirectCast(literal.BindingContainer, RepeaterItem)
             literal.Text = Convert.ToString(MyBase.Eval("CommentedDate"), CultureInfo.CurrentCulture)
         End Sub
 
@@ -328,7 +325,6 @@ Namespace ASP
 
         Public Sub __DataBinding__control6(ByVal sender As Object, ByVal e As EventArgs)
             Dim literal As Literal = DirectCast(sender, Literal)
-            Dim container As RepeaterItem = DirectCast(literal.BindingContainer, RepeaterItem)
             literal.Text = Convert.ToString(MyBase.Eval("Comment"), CultureInfo.CurrentCulture)
         End Sub
 

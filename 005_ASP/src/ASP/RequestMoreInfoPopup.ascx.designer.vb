@@ -38,7 +38,7 @@ Public Class controls_requestmoreinfopopup_ascx
     '''</remarks>
     Protected Overloads ReadOnly Property ApplicationInstance() As Global.System.Web.HttpApplication
         Get
-            Return CType(Me.Context.ApplicationInstance, Global.System.Web.HttpApplication)
+            Return Me.Context.ApplicationInstance
         End Get
     End Property
 

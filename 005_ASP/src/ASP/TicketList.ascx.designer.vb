@@ -121,7 +121,6 @@ Public Class controls_ticketlist_ascx
 
     Public Sub __DataBinding__control9(ByVal sender As Object, ByVal e As EventArgs)
         Dim label As Label = CType(sender, Label)
-        Dim dataItem As ListViewDataItem = CType(label.BindingContainer, ListViewDataItem)
         label.Text = Convert.ToString(Me.Eval("TicketId"), CultureInfo.CurrentCulture)
     End Sub
 
@@ -137,7 +136,6 @@ Public Class controls_ticketlist_ascx
 
     Public Sub __DataBinding__control10(ByVal sender As Object, ByVal e As EventArgs)
         Dim label As Label = CType(sender, Label)
-        Dim dataItem As ListViewDataItem = CType(label.BindingContainer, ListViewDataItem)
         label.Text = Global.System.Web.HttpUtility.HtmlEncode(Convert.ToString(Me.Eval("Type"), CultureInfo.CurrentCulture))
     End Sub
 
@@ -153,7 +151,6 @@ Public Class controls_ticketlist_ascx
 
     Public Sub __DataBinding__control11(ByVal sender As Object, ByVal e As EventArgs)
         Dim link As HyperLink = CType(sender, HyperLink)
-        Dim dataItem As ListViewDataItem = CType(link.BindingContainer, ListViewDataItem)
         link.NavigateUrl = Convert.ToString(String.Format("~/ViewTicket.aspx?id={0}", Me.Eval("TicketId")), CultureInfo.CurrentCulture)
         link.Text = Global.System.Web.HttpUtility.HtmlEncode(Convert.ToString(Me.Eval("Title"), CultureInfo.CurrentCulture))
     End Sub
@@ -170,7 +167,6 @@ Public Class controls_ticketlist_ascx
 
     Public Sub __DataBinding__control12(ByVal sender As Object, ByVal e As EventArgs)
         Dim label As Label = CType(sender, Label)
-        Dim dataItem As ListViewDataItem = CType(label.BindingContainer, ListViewDataItem)
         label.Text = Global.System.Web.HttpUtility.HtmlEncode(Convert.ToString(Global.TicketDesk.Engine.SecurityManager.GetUserDisplayName(DirectCast(Me.Eval("Owner"), String)), CultureInfo.CurrentCulture))
     End Sub
 
@@ -186,7 +182,6 @@ Public Class controls_ticketlist_ascx
 
     Public Sub __DataBinding__control13(ByVal sender As Object, ByVal e As EventArgs)
         Dim label As Label = CType(sender, Label)
-        Dim dataItem As ListViewDataItem = CType(label.BindingContainer, ListViewDataItem)
         label.Text = Global.System.Web.HttpUtility.HtmlEncode(Convert.ToString(Global.TicketDesk.Engine.SecurityManager.GetUserDisplayName(DirectCast(Me.Eval("AssignedTo"), String)), CultureInfo.CurrentCulture))
     End Sub
 
@@ -202,7 +197,6 @@ Public Class controls_ticketlist_ascx
 
     Public Sub __DataBinding__control14(ByVal sender As Object, ByVal e As EventArgs)
         Dim label As Label = CType(sender, Label)
-        Dim dataItem As ListViewDataItem = CType(label.BindingContainer, ListViewDataItem)
         label.Text = Global.System.Web.HttpUtility.HtmlEncode(Convert.ToString(Me.Eval("CurrentStatus"), CultureInfo.CurrentCulture))
     End Sub
 
@@ -218,7 +212,6 @@ Public Class controls_ticketlist_ascx
 
     Public Sub __DataBinding__control15(ByVal sender As Object, ByVal e As EventArgs)
         Dim label As Label = CType(sender, Label)
-        Dim dataItem As ListViewDataItem = CType(label.BindingContainer, ListViewDataItem)
         label.Text = Global.System.Web.HttpUtility.HtmlEncode(Convert.ToString(Me.Eval("Category"), CultureInfo.CurrentCulture))
     End Sub
 
@@ -234,7 +227,6 @@ Public Class controls_ticketlist_ascx
 
     Public Sub __DataBinding__control16(ByVal sender As Object, ByVal e As EventArgs)
         Dim label As Label = CType(sender, Label)
-        Dim dataItem As ListViewDataItem = CType(label.BindingContainer, ListViewDataItem)
         label.Text = Global.System.Web.HttpUtility.HtmlEncode(Convert.ToString(Me.Eval("Priority"), CultureInfo.CurrentCulture))
     End Sub
 
@@ -250,7 +242,6 @@ Public Class controls_ticketlist_ascx
 
     Public Sub __DataBinding__control17(ByVal sender As Object, ByVal e As EventArgs)
         Dim label As Label = CType(sender, Label)
-        Dim dataItem As ListViewDataItem = CType(label.BindingContainer, ListViewDataItem)
         label.Text = Convert.ToString(DirectCast(Me.Eval("CreatedDate"), DateTime).ToString("d"), CultureInfo.CurrentCulture)
     End Sub
 
@@ -266,13 +257,12 @@ Public Class controls_ticketlist_ascx
 
     Public Sub __DataBinding__control18(ByVal sender As Object, ByVal e As EventArgs)
         Dim label As Label = CType(sender, Label)
-        Dim dataItem As ListViewDataItem = CType(label.BindingContainer, ListViewDataItem)
         label.Text = Convert.ToString(DirectCast(Me.Eval("LastUpdateDate"), DateTime).ToString("d"), CultureInfo.CurrentCulture)
     End Sub
 
     <DebuggerNonUserCode()> _
     Private Sub __BuildControl__control8(ByVal __ctrl As Control)
-        Dim parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+        Dim parser As IParserAccessor = __ctrl
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "            <tr class=""TicketListAltRow"">" & vbCrLf & "                <td>" & vbCrLf & "                    "))
         Dim ticketIdLabel As Label = __BuildControl__control9()
         parser.AddParsedSubObject(ticketIdLabel)
@@ -332,7 +322,7 @@ Public Class controls_ticketlist_ascx
     <DebuggerNonUserCode()> _
     Private Function __BuildControl__control29() As HtmlTableCell
         Dim cell As HtmlTableCell = New HtmlTableCell("th")
-        Dim parser As IParserAccessor = CType(cell, IParserAccessor)
+        Dim parser As IParserAccessor = cell
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    "))
         Dim sortLink As LinkButton = __BuildControl__control30()
         parser.AddParsedSubObject(sortLink)
@@ -368,7 +358,7 @@ Public Class controls_ticketlist_ascx
     <DebuggerNonUserCode()> _
     Private Function __BuildControl__control32() As HtmlTableCell
         Dim cell As HtmlTableCell = New HtmlTableCell("th")
-        Dim parser As IParserAccessor = CType(cell, IParserAccessor)
+        Dim parser As IParserAccessor = cell
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    "))
         Dim sortLink As LinkButton = __BuildControl__control33()
         parser.AddParsedSubObject(sortLink)
@@ -405,7 +395,7 @@ Public Class controls_ticketlist_ascx
     Private Function __BuildControl__control35() As HtmlTableCell
         Dim cell As HtmlTableCell = New HtmlTableCell("th")
         CType(cell, IAttributeAccessor).SetAttribute("style", "width: 100%; white-space: normal;")
-        Dim parser As IParserAccessor = CType(cell, IParserAccessor)
+        Dim parser As IParserAccessor = cell
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    "))
         Dim sortLink As LinkButton = __BuildControl__control36()
         parser.AddParsedSubObject(sortLink)
@@ -441,7 +431,7 @@ Public Class controls_ticketlist_ascx
     <DebuggerNonUserCode()> _
     Private Function __BuildControl__control38() As HtmlTableCell
         Dim cell As HtmlTableCell = New HtmlTableCell("th")
-        Dim parser As IParserAccessor = CType(cell, IParserAccessor)
+        Dim parser As IParserAccessor = cell
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    "))
         Dim sortLink As LinkButton = __BuildControl__control39()
         parser.AddParsedSubObject(sortLink)
@@ -477,7 +467,7 @@ Public Class controls_ticketlist_ascx
     <DebuggerNonUserCode()> _
     Private Function __BuildControl__control41() As HtmlTableCell
         Dim cell As HtmlTableCell = New HtmlTableCell("th")
-        Dim parser As IParserAccessor = CType(cell, IParserAccessor)
+        Dim parser As IParserAccessor = cell
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    "))
         Dim sortLink As LinkButton = __BuildControl__control42()
         parser.AddParsedSubObject(sortLink)
@@ -513,7 +503,7 @@ Public Class controls_ticketlist_ascx
     <DebuggerNonUserCode()> _
     Private Function __BuildControl__control44() As HtmlTableCell
         Dim cell As HtmlTableCell = New HtmlTableCell("th")
-        Dim parser As IParserAccessor = CType(cell, IParserAccessor)
+        Dim parser As IParserAccessor = cell
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    "))
         Dim sortLink As LinkButton = __BuildControl__control45()
         parser.AddParsedSubObject(sortLink)
@@ -549,7 +539,7 @@ Public Class controls_ticketlist_ascx
     <DebuggerNonUserCode()> _
     Private Function __BuildControl__control47() As HtmlTableCell
         Dim cell As HtmlTableCell = New HtmlTableCell("th")
-        Dim parser As IParserAccessor = CType(cell, IParserAccessor)
+        Dim parser As IParserAccessor = cell
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    "))
         Dim sortLink As LinkButton = __BuildControl__control48()
         parser.AddParsedSubObject(sortLink)
@@ -585,7 +575,7 @@ Public Class controls_ticketlist_ascx
     <DebuggerNonUserCode()> _
     Private Function __BuildControl__control50() As HtmlTableCell
         Dim cell As HtmlTableCell = New HtmlTableCell("th")
-        Dim parser As IParserAccessor = CType(cell, IParserAccessor)
+        Dim parser As IParserAccessor = cell
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    "))
         Dim sortLink As LinkButton = __BuildControl__control51()
         parser.AddParsedSubObject(sortLink)
@@ -621,7 +611,7 @@ Public Class controls_ticketlist_ascx
     <DebuggerNonUserCode()> _
     Private Function __BuildControl__control53() As HtmlTableCell
         Dim cell As HtmlTableCell = New HtmlTableCell("th")
-        Dim parser As IParserAccessor = CType(cell, IParserAccessor)
+        Dim parser As IParserAccessor = cell
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    "))
         Dim sortLink As LinkButton = __BuildControl__control54()
         parser.AddParsedSubObject(sortLink)
@@ -657,7 +647,7 @@ Public Class controls_ticketlist_ascx
     <DebuggerNonUserCode()> _
     Private Function __BuildControl__control56() As HtmlTableCell
         Dim cell As HtmlTableCell = New HtmlTableCell("th")
-        Dim parser As IParserAccessor = CType(cell, IParserAccessor)
+        Dim parser As IParserAccessor = cell
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    "))
         Dim sortLink As LinkButton = __BuildControl__control57()
         parser.AddParsedSubObject(sortLink)
@@ -757,7 +747,7 @@ Public Class controls_ticketlist_ascx
     Private Function __BuildControl__control62() As HtmlTableCell
         Dim cell As HtmlTableCell = New HtmlTableCell("td")
         cell.ColSpan = 10
-        Dim parser As IParserAccessor = CType(cell, IParserAccessor)
+        Dim parser As IParserAccessor = cell
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    "))
         Dim pager As DataPager = __BuildControl__control63()
         parser.AddParsedSubObject(pager)
@@ -803,7 +793,7 @@ Public Class controls_ticketlist_ascx
     <DebuggerNonUserCode()> _
     Private Function __BuildControl__control24() As HtmlTableCell
         Dim cell As HtmlTableCell = New HtmlTableCell("td")
-        Dim parser As IParserAccessor = CType(cell, IParserAccessor)
+        Dim parser As IParserAccessor = cell
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                        "))
         Dim table As HtmlTable = __BuildControl__control25()
         parser.AddParsedSubObject(table)
@@ -843,7 +833,7 @@ Public Class controls_ticketlist_ascx
 
     <DebuggerNonUserCode()> _
     Private Sub __BuildControl__control19(ByVal __ctrl As Control)
-        Dim parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+        Dim parser As IParserAccessor = __ctrl
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "            "))
         Dim table As HtmlTable = __BuildControl__control20()
         parser.AddParsedSubObject(table)
@@ -854,7 +844,7 @@ Public Class controls_ticketlist_ascx
     Private Function __BuildControl__control73() As HtmlTableCell
         Dim cell As HtmlTableCell = New HtmlTableCell("td")
         CType(cell, IAttributeAccessor).SetAttribute("style", "width: 100%; height: 75px; padding: 5px;")
-        Dim parser As IParserAccessor = CType(cell, IParserAccessor)
+        Dim parser As IParserAccessor = cell
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                        No data was returned." & vbCrLf & "                    "))
         Return cell
     End Function
@@ -889,7 +879,7 @@ Public Class controls_ticketlist_ascx
 
     <DebuggerNonUserCode()> _
     Private Sub __BuildControl__control68(ByVal __ctrl As Control)
-        Dim parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+        Dim parser As IParserAccessor = __ctrl
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "            "))
         Dim table As HtmlTable = __BuildControl__control69()
         parser.AddParsedSubObject(table)
@@ -908,7 +898,6 @@ Public Class controls_ticketlist_ascx
 
     Public Sub __DataBinding__control75(ByVal sender As Object, ByVal e As EventArgs)
         Dim label As Label = CType(sender, Label)
-        Dim dataItem As ListViewDataItem = CType(label.BindingContainer, ListViewDataItem)
         label.Text = Convert.ToString(Me.Eval("TicketId"), CultureInfo.CurrentCulture)
     End Sub
 
@@ -924,7 +913,6 @@ Public Class controls_ticketlist_ascx
 
     Public Sub __DataBinding__control76(ByVal sender As Object, ByVal e As EventArgs)
         Dim label As Label = CType(sender, Label)
-        Dim dataItem As ListViewDataItem = CType(label.BindingContainer, ListViewDataItem)
         label.Text = Global.System.Web.HttpUtility.HtmlEncode(Convert.ToString(Me.Eval("Type"), CultureInfo.CurrentCulture))
     End Sub
 
@@ -940,7 +928,6 @@ Public Class controls_ticketlist_ascx
 
     Public Sub __DataBinding__control77(ByVal sender As Object, ByVal e As EventArgs)
         Dim link As HyperLink = CType(sender, HyperLink)
-        Dim dataItem As ListViewDataItem = CType(link.BindingContainer, ListViewDataItem)
         link.NavigateUrl = Convert.ToString(String.Format("~/ViewTicket.aspx?id={0}", Me.Eval("TicketId")), CultureInfo.CurrentCulture)
         link.Text = Global.System.Web.HttpUtility.HtmlEncode(Convert.ToString(Me.Eval("Title"), CultureInfo.CurrentCulture))
     End Sub
@@ -957,7 +944,6 @@ Public Class controls_ticketlist_ascx
 
     Public Sub __DataBinding__control78(ByVal sender As Object, ByVal e As EventArgs)
         Dim label As Label = CType(sender, Label)
-        Dim dataItem As ListViewDataItem = CType(label.BindingContainer, ListViewDataItem)
         label.Text = Global.System.Web.HttpUtility.HtmlEncode(Convert.ToString(Global.TicketDesk.Engine.SecurityManager.GetUserDisplayName(DirectCast(Me.Eval("Owner"), String)), CultureInfo.CurrentCulture))
     End Sub
 
@@ -973,7 +959,6 @@ Public Class controls_ticketlist_ascx
 
     Public Sub __DataBinding__control79(ByVal sender As Object, ByVal e As EventArgs)
         Dim label As Label = CType(sender, Label)
-        Dim dataItem As ListViewDataItem = CType(label.BindingContainer, ListViewDataItem)
         label.Text = Global.System.Web.HttpUtility.HtmlEncode(Convert.ToString(Global.TicketDesk.Engine.SecurityManager.GetUserDisplayName(DirectCast(Me.Eval("AssignedTo"), String)), CultureInfo.CurrentCulture))
     End Sub
 
@@ -989,7 +974,6 @@ Public Class controls_ticketlist_ascx
 
     Public Sub __DataBinding__control80(ByVal sender As Object, ByVal e As EventArgs)
         Dim label As Label = CType(sender, Label)
-        Dim dataItem As ListViewDataItem = CType(label.BindingContainer, ListViewDataItem)
         label.Text = Global.System.Web.HttpUtility.HtmlEncode(Convert.ToString(Me.Eval("CurrentStatus"), CultureInfo.CurrentCulture))
     End Sub
 
@@ -1005,7 +989,6 @@ Public Class controls_ticketlist_ascx
 
     Public Sub __DataBinding__control81(ByVal sender As Object, ByVal e As EventArgs)
         Dim label As Label = CType(sender, Label)
-        Dim dataItem As ListViewDataItem = CType(label.BindingContainer, ListViewDataItem)
         label.Text = Global.System.Web.HttpUtility.HtmlEncode(Convert.ToString(Me.Eval("Category"), CultureInfo.CurrentCulture))
     End Sub
 
@@ -1021,7 +1004,6 @@ Public Class controls_ticketlist_ascx
 
     Public Sub __DataBinding__control82(ByVal sender As Object, ByVal e As EventArgs)
         Dim label As Label = CType(sender, Label)
-        Dim dataItem As ListViewDataItem = CType(label.BindingContainer, ListViewDataItem)
         label.Text = Global.System.Web.HttpUtility.HtmlEncode(Convert.ToString(Me.Eval("Priority"), CultureInfo.CurrentCulture))
     End Sub
 
@@ -1037,7 +1019,6 @@ Public Class controls_ticketlist_ascx
 
     Public Sub __DataBinding__control83(ByVal sender As Object, ByVal e As EventArgs)
         Dim label As Label = CType(sender, Label)
-        Dim dataItem As ListViewDataItem = CType(label.BindingContainer, ListViewDataItem)
         label.Text = Convert.ToString(DirectCast(Me.Eval("CreatedDate"), DateTime).ToString("d"), CultureInfo.CurrentCulture)
     End Sub
 
@@ -1053,13 +1034,12 @@ Public Class controls_ticketlist_ascx
 
     Public Sub __DataBinding__control84(ByVal sender As Object, ByVal e As EventArgs)
         Dim label As Label = CType(sender, Label)
-        Dim dataItem As ListViewDataItem = CType(label.BindingContainer, ListViewDataItem)
         label.Text = Convert.ToString(DirectCast(Me.Eval("LastUpdateDate"), DateTime).ToString("d"), CultureInfo.CurrentCulture)
     End Sub
 
     <DebuggerNonUserCode()> _
     Private Sub __BuildControl__control74(ByVal __ctrl As Control)
-        Dim parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+        Dim parser As IParserAccessor = __ctrl
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "            <tr class=""TicketListRow"">" & vbCrLf & "                <td>" & vbCrLf & "                    "))
         Dim ticketIdLabel As Label = __BuildControl__control75()
         parser.AddParsedSubObject(ticketIdLabel)
@@ -1111,7 +1091,7 @@ Public Class controls_ticketlist_ascx
     <DebuggerNonUserCode()> _
     Private Sub __BuildControlTree(ByVal __ctrl As controls_ticketlist_ascx)
         Dim dropDown As DropDownList = __BuildControlPageSizeDropDownList()
-        Dim parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+        Dim parser As IParserAccessor = __ctrl
         parser.AddParsedSubObject(dropDown)
         Dim listView As ListView = __BuildControlTicketListView()
         parser.AddParsedSubObject(listView)

@@ -101,10 +101,10 @@ Public Class userroles_aspx
     Private Function __BuildControlDeleteUserConfirm() As Global.AjaxControlToolkit.ConfirmButtonExtender
         Dim extender As Global.AjaxControlToolkit.ConfirmButtonExtender = New Global.AjaxControlToolkit.ConfirmButtonExtender()
         Me.DeleteUserConfirm = extender
-        CType(extender, System.Web.UI.Control).ApplyStyleSheetSkin(Me)
-        CType(extender, System.Web.UI.Control).ID = "DeleteUserConfirm"
+        extender.ApplyStyleSheetSkin(Me)
+        extender.ID = "DeleteUserConfirm"
         extender.ConfirmText = "Are you sure you would like to delete this user (this action cannot be undone)?"
-        CType(extender, System.Web.UI.ExtenderControl).TargetControlID = "DeleteUserButton"
+        extender.TargetControlID = "DeleteUserButton"
         Return extender
     End Function
 
