@@ -1,5 +1,5 @@
 Namespace TicketDesk
-    Public Class TicketCenter1
+    Public Class TicketCenterMaster
         Inherits MasterPage
 
         Protected WithEvents UnassignedTicketsMenuLink As HyperLink

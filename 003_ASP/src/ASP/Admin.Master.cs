@@ -279,11 +279,11 @@ namespace ASP {
 
         // A fresh dictionary is used, so the menu sees only targetViewName and none of the page's
         // view data.
-        var vdd = new ViewDataDictionary();
+        var miniNavData = new ViewDataDictionary();
         // Page.ToString() yields the page's full type name, for example
         // "ASP.areas_admin_views_securitymanagement_index_aspx". AdminMiniNav prefix-matches this
         // name to pick the bold link. Overriding ToString on a view would break the highlighting.
-        vdd.Add("targetViewName", this.Page.ToString());
+        miniNavData.Add("targetViewName", this.Page.ToString());
 	
             
             #line default
@@ -298,7 +298,7 @@ namespace ASP {
             
             #line 37 "..\..\Areas\Admin\Views\Shared\Admin.Master"
 // The explicit dictionary is passed so that the targetViewName key always reaches the menu.
-System.Web.Mvc.Html.RenderPartialExtensions.RenderPartial((System.Web.Mvc.HtmlHelper)(System.Web.Mvc.HtmlHelper<object>)Html, MVC.Admin.Shared.Views.AdminMiniNav, vdd);
+System.Web.Mvc.Html.RenderPartialExtensions.RenderPartial(Html, MVC.Admin.Shared.Views.AdminMiniNav, miniNavData);
             
             #line default
             #line hidden

@@ -184,8 +184,8 @@ Namespace ASP
         End Function
 
         <System.Diagnostics.DebuggerNonUserCode()>
-        Public Overrides Sub ProcessRequest(requestContext As HttpContext)
-            MyBase.ProcessRequest(requestContext)
+        Public Overrides Sub ProcessRequest(context As HttpContext)
+            MyBase.ProcessRequest(context)
         End Sub
     End Class
 End Namespace

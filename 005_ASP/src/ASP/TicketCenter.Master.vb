@@ -4,7 +4,7 @@ Imports System.Web.UI.WebControls
 Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class ticketcenter_master
-        Inherits TicketDesk.TicketCenter1
+        Inherits TicketDesk.TicketCenterMaster
 
         Private __Template_SubContentPlaceHolder As ITemplate
         Private Shared __initialized As Boolean
@@ -34,7 +34,7 @@ Namespace ASP
             End Get
         End Property
 
-        <TemplateInstance(TemplateInstance.Single), TemplateContainer(GetType(TicketDesk.TicketCenter1))>
+        <TemplateInstance(TemplateInstance.Single), TemplateContainer(GetType(TicketDesk.TicketCenterMaster))>
         Public Overridable Property Template_SubContentPlaceHolder As ITemplate
             Get
                 Return __Template_SubContentPlaceHolder
